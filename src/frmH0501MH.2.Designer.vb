@@ -1,0 +1,51 @@
+Partial Class frmH0501MH
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CntFP As cntFkeyPanel.cntFkeyPanel
+    Friend WithEvents CntHP As cntHaedPanel.cntHeadPanel
+    Friend WithEvents lbl処理区分 As System.Windows.Forms.Label
+    Friend WithEvents pnlKey As System.Windows.Forms.Panel
+    Friend WithEvents lblTenpoCD As System.Windows.Forms.Label
+    Friend WithEvents lblTenpoNM As System.Windows.Forms.Label
+    Friend WithEvents lblTantoCD As System.Windows.Forms.Label
+    Friend WithEvents lbl顧客CCD As System.Windows.Forms.Label
+    Friend WithEvents lblTantoNM As System.Windows.Forms.Label
+    Friend WithEvents lbl顧客NM As System.Windows.Forms.Label
+    Friend WithEvents lblDDate As System.Windows.Forms.Label
+    Friend WithEvents lblBiko As System.Windows.Forms.Label
+    Friend WithEvents txtBiko As NnsTextBox.NnsTextBox
+    Friend WithEvents lblDenp As System.Windows.Forms.Label
+    Friend WithEvents txtDenp As NnsTextBox.NnsTextBox
+    Friend WithEvents txtDDate As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl区分 As System.Windows.Forms.Label
+    Friend WithEvents txtTenpo As NnsTextBox.NnsTextBox
+    Friend WithEvents txtTanto As NnsTextBox.NnsTextBox
+    Friend WithEvents txt顧客 As NnsTextBox.NnsTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboKUBUN As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlTAIL As System.Windows.Forms.Panel
+    Friend WithEvents lblTkosu As System.Windows.Forms.Label
+    Friend WithEvents lblTURkei As System.Windows.Forms.Label
+    Friend WithEvents cboTenpo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTanto As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo顧客 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPrinter As System.Windows.Forms.Label
+    Friend WithEvents lblPrnTitle As System.Windows.Forms.Label
+    Friend WithEvents txtRegi As NnsTextBox.NnsTextBox
+    Friend WithEvents lblRegi As System.Windows.Forms.Label
+    Friend WithEvents txt客層 As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl客層CD As System.Windows.Forms.Label
+    Friend WithEvents lbl客層NM As System.Windows.Forms.Label
+    Friend WithEvents cbo客層 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblTtax As System.Windows.Forms.Label
+    Friend WithEvents lblTNebiki As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txt小計値引 As NnsTextBox.NnsTextBox
+    Friend WithEvents grpPrint As System.Windows.Forms.GroupBox
+    Friend WithEvents chkPrint As System.Windows.Forms.CheckBox
+End Class

@@ -128,6 +128,11 @@ Module modH0501MH
         削除
     End Enum
 
+    ' txtDenp_KeyDown の分岐: 新規は新しい伝票番号、変更・削除は入力された伝票を読む
+    Public Const cModeTorokuInit As 処理Mode = 処理Mode.新規
+    Public Const cModeTorokuNext As 処理Mode = 処理Mode.削除
+    Public Const cModeHenkou As 処理Mode = 処理Mode.変更
+
 
     ''' <summary>
     ''' New on an enum gives its zero value, so the mode starts as 新規.
@@ -241,10 +246,10 @@ Module modH0501MH
 
 #Region "動的DB"
 
-    Public gudtMeisai() As ClsURTZ.Data_M
-    Public gudtGoukei() As ClsURTZ.Data_T
+    Public gudtMeisai() As clsURTZ.ClsURTZ.Data_M
+    Public gudtGoukei() As clsURTZ.ClsURTZ.Data_T
 
-    Public glstData_T28 As New List(Of ClsURTZ.Data_T)
+    Public glstData_T28 As New List(Of clsURTZ.ClsURTZ.Data_T)
 
 #End Region
 

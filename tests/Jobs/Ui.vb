@@ -1,0 +1,102 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the real forms in the tests: answers the modal dialogs that the program opens (each is
+''' logged as "caption|text"), pumps events, and calls the forms' private handlers as the keys do.
+''' </summary>
+Public Module Ui
+
+    Public ReadOnly Log As New List(Of String)
+    ''' <summary>Handlers for the next modal dialogs, in order; each returns True once it has answered.</summary>
+    Public ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
+    Private WithEvents mTimer As New Timer With {.Interval = 50}
+    Private mBusy As Boolean
+
+    Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
+        If mBusy Then Return
+        mBusy = True
+        Try
+            For Each f As Form In New ArrayList(Application.OpenForms)
+                If f.Modal AndAlso f.Visible Then Answer(f)
+            Next
+        Finally
+            mBusy = False
+        End Try
+    End Sub
+
+    Private Sub Answer(f As Form)
+        Dim text = TryCast(GetField(f, "msgbox_text"), String)
+        Log.Add(f.Text & "|" & If(text, f.GetType.Name))
+        If Answers.Count > 0 AndAlso Answers.Peek()(f) Then
+            Answers.Dequeue()
+        ElseIf f.Modal AndAlso f.Visible Then
+            ' A message box takes Yes or OK; any other dialog is cancelled.
+            If text Is Nothing Then
+                f.DialogResult = DialogResult.Cancel
+            ElseIf CType(GetField(f, "msgbox_buttons"), MessageBoxButtons) = MessageBoxButtons.YesNo Then
+                f.DialogResult = DialogResult.Yes
+            Else
+                f.DialogResult = DialogResult.OK
+            End If
+        End If
+    End Sub
+
+    Public Sub StartAnswering()
+        mTimer.Start()
+    End Sub
+
+    ''' <summary>Lets the message loop run for a while.</summary>
+    Public Sub Pump(Optional ms As Integer = 100)
+        Dim t = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Date.Now < t
+    End Sub
+
+    Private Function Find(t As Type, name As String, args As Object()) As MethodInfo
+        Do While t IsNot Nothing
+            For Each m In t.GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+                If m.Name = name AndAlso m.GetParameters.Length = args.Length Then Return m
+            Next
+            t = t.BaseType
+        Loop
+        Throw New MissingMethodException(name)
+    End Function
+
+    ''' <summary>Calls a (private) method of the form as the event that runs it would.</summary>
+    Public Function [Call](target As Object, name As String, ParamArray args As Object()) As Object
+        Try
+            Return Find(target.GetType, name, args).Invoke(target, args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    Public Function GetField(target As Object, name As String) As Object
+        Dim t = target.GetType
+        Do While t IsNot Nothing
+            Dim fi = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If fi IsNot Nothing Then Return fi.GetValue(target)
+            t = t.BaseType
+        Loop
+        Return Nothing
+    End Function
+
+    ''' <summary>Presses a key on the form (KeyPreview): F1..F24 go through the function-key panel.</summary>
+    Public Sub Press(frm As Form, key As Keys)
+        [Call](frm, frm.GetType.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(m) m.Name.EndsWith("_KeyDown") AndAlso m.Name.StartsWith("frm")).Name, frm, New KeyEventArgs(key))
+        Pump(50)
+    End Sub
+
+    ''' <summary>Runs a SQL query against the program's database and returns the first value.</summary>
+    Public Function Scalar(sql As String, ParamArray binds As Object()) As Object
+        Using cmd As New Oracle.DataAccess.Client.OracleCommand(sql, H0501MH.modH0501MH.gobjCommDB.mcnnMate)
+            For i = 0 To binds.Length - 1
+                cmd.Parameters.Add("P" & i, binds(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+End Module

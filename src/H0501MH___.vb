@@ -328,6 +328,8 @@ Public Class frmH0501MH_会計
         End If
         ' Totals are built only after the zero-balance check and the optional confirmation have
         ' both passed.
+        mdec伝票合計 = Replace(lbl伝票合計.Text, ",", "")
+        mdec小計値引 = Replace(txt小計値引.Text, ",", "")
         subMake合計行()
         Return True
 
@@ -501,6 +503,7 @@ Public Class frmH0501MH_会計
         Dim intTender As Integer = fncCheck_CInt(txtTender.Text)
 
         lblTenderNM.Text = fncGetNM_MyTable(gdtbTENDER, intTender)
+        fncChangeCreditSorce(intTender)
 
 
     End Sub

@@ -37,9 +37,9 @@ Public Class mFrm顧客売上履歴
         For i = 0 To strHead.Length - 1
             dgv.Columns(i).HeaderText = strHead(i)
         Next
-        For i = strHead.Length To dgv.Columns.Count - 1
-            dgv.Columns(i).Visible = False
-        Next
+        Do While dgv.Columns.Count > strHead.Length
+            dgv.Columns.RemoveAt(strHead.Length)
+        Loop
         For Each strCol In strNum
             dgv.Columns(strCol).DefaultCellStyle = New DataGridViewCellStyle With {.Format = "#,##0", .Alignment = DataGridViewContentAlignment.MiddleRight}
         Next

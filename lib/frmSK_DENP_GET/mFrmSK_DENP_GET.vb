@@ -79,7 +79,7 @@ Public Class mFrmSK_DENP_GET
             dgv.Columns(i).HeaderText = strHead(i)
         Next
         For Each strCol In {"KUBN", "TENPO", "S_DATE"}
-            dgv.Columns(strCol).Visible = False
+            dgv.Columns.Remove(strCol)
         Next
         dgv.Columns("DDATE").DefaultCellStyle.Format = "0000/00/00"
         dgv.Columns("TOTAL").DefaultCellStyle = New DataGridViewCellStyle With {.Format = "#,##0", .Alignment = DataGridViewContentAlignment.MiddleRight}

@@ -99,4 +99,8 @@ Public Module Ui
         End Using
     End Function
 
+    Public Function Num(sql As String, ParamArray binds As Object()) As Decimal
+        Return CDec(Scalar(sql, binds))
+    End Function
+
 End Module

@@ -1,0 +1,89 @@
+Imports Xunit
+Imports H0501MH
+Imports H0501MH.modH0501MH
+
+<Collection("Forms")>
+Public Class JobTests
+
+    <Fact>
+    Public Sub Job01_StartShowsTheHeaderAndConfirmsTheStaff()
+        Dim f = MainScreen.Screen()
+        Assert.True(f.Visible)
+        Assert.Equal("売上伝票 入力", f.CntHP.mcntHP_NAME(0))
+        Assert.Equal("H0501MH", f.CntHP.mcntHP_NAME(1))
+        Assert.Equal("1", f.CntHP.mcntHP_NAME(4))
+        Assert.Equal("1", f.CntHP.mcntHP_NAME(8))
+        Assert.Equal("山田 太郎", f.CntHP.mcntHP_NAME(9))
+        Assert.Equal("本店", f.lblTenpoNM.Text)
+        Assert.Equal("区分", f.lbl区分.Text)
+    End Sub
+
+    ' Fills the header of a new slip as a user types it: customer, customer type, staff.
+    Private Function NewHeader(Optional customer As String = "1001") As frmH0501MH
+        Dim f = MainScreen.NewSlip()
+        MainScreen.Type(f.txt顧客, customer)
+        MainScreen.Type(f.txt客層, "1")
+        MainScreen.Type(f.txtTanto, "1")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Job02_BlankSlipNumberTakesTheNextNumberAndOpensTheLines()
+        Dim f = NewHeader()
+        Assert.Equal("鈴木 一郎", f.lbl顧客NM.Text)
+        Assert.Equal("999", f.txtRegi.Text)
+        Dim before = CInt(Ui.Scalar("SELECT URITZ_SEQ.NEXTVAL FROM DUAL"))
+        MainScreen.EnterSlipNumber(f, "")
+        Assert.Equal(before + 1, CInt(f.txtDenp.Text))
+        Assert.Equal(1, f.mrsMeisai.RowCount)
+        Assert.False(f.cboKUBUN.Enabled)
+        Assert.False(f.txt顧客.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Job02_HeaderChecksRefuseMissingAndDuplicateKeys()
+        Dim f = MainScreen.NewSlip()
+        MainScreen.EnterSlipNumber(f, "")
+        Assert.Contains("確認|得意先の入力がありません", Ui.Log)
+        Assert.Equal(0, f.mrsMeisai.RowCount)
+
+        f = NewHeader("1009")
+        Assert.Contains(Ui.Log, Function(l) l.Contains("は削除されています"))
+        Ui.Log.Clear()
+        MainScreen.EnterSlipNumber(f, "901")
+        Assert.Contains("確認|得意先コードの登録がありません", Ui.Log)
+
+        f = NewHeader()
+        MainScreen.EnterSlipNumber(f, "901")
+        Assert.Contains(Ui.Log, Function(l) l.StartsWith("確認|既にこの伝票はあります"))
+        Assert.Equal(0, f.mrsMeisai.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub Job03_ProductCodeFillsTheLineAndQuantityRecomputesTheTotals()
+        Dim f = MainScreen.NewSlipWithNumber()
+        MainScreen.AddLine(f, "4900000000016", "2")
+        Assert.Equal("シャツ", f.mrsMeisai(0, "JAN_NM").Value)
+        Assert.Equal(2D, CDec(f.mrsMeisai(0, "KOSU").Value))
+        Assert.Equal("2", f.lblTkosu.Text)
+        Assert.Equal("2,000", f.lblTURkei.Text)
+        Assert.Equal("200", f.lblTtax.Text)
+        Assert.Equal("2,200", f.lblTotal.Text)
+        Assert.Equal(2, f.mrsMeisai.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub Job04_F12RegistersTheSlipWithItsLinesAndTotals()
+        Dim f = MainScreen.NewSlipWithNumber()
+        Dim denp = CInt(f.txtDenp.Text)
+        MainScreen.AddLine(f, "4900000000016", "2")
+        MainScreen.AddLine(f, "4900000000023", "1")
+        Ui.Press(f, Keys.F12)
+        Assert.Equal(2D, Ui.Num("SELECT COUNT(*) FROM URTZM WHERE DENP = :P0 AND DELDATE = 0", denp))
+        Assert.Equal(2750D, Ui.Num("SELECT DATA3 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0 AND DELDATE = 0", denp))
+        Assert.Equal(2750D, Ui.Num("SELECT SUM(DATA1) FROM URTZT WHERE DENP = :P0 AND DKUBN = 1 AND DELDATE = 0", denp))
+        Assert.Equal("", f.txtDenp.Text)
+        Assert.Equal(0, f.mrsMeisai.RowCount)
+    End Sub
+
+End Class

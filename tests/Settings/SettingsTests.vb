@@ -1,0 +1,83 @@
+' Job 10, Shift+F5 設定: the super password, the per-field settings and F12, and the screen
+' definition file that the main screen writes and reads back.
+Imports System.IO
+Imports Xunit
+Imports H0501MH
+Imports H0501MH.modH0501MH
+
+Namespace Settings
+
+    <Collection("Forms")>
+    Public Class SettingsTests
+
+        ' Opens the dialog and answers its password dialog with the number typed and Enter.
+        Private Function Open(strPass As String) As frmH0501MH_設定
+            Ui.Answers.Enqueue(Function(f)
+                                   If Not TypeOf f Is cls共通.mFrmPassWord Then Return False
+                                   f.Controls.OfType(Of TextBox).Single().Text = strPass
+                                   Ui.Call(f, "mFrmPassWord_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                                   Return True
+                               End Function)
+            Dim frm As New frmH0501MH_設定
+            frm.Show()
+            Ui.Pump(300)
+            Return frm
+        End Function
+
+        Private Sub Press(frm As frmH0501MH_設定, key As Keys)
+            Ui.Call(frm, "FrmMT1205_設定_KeyDown", frm, New KeyEventArgs(key))
+            Ui.Pump(100)
+        End Sub
+
+        ' use, initial, focus and default of one field
+        Private Function Fields(i As Integer) As String
+            With gudt項目Data(i)
+                Return .intLevel & "," & .intInit & "," & .intFocus & "," & .strNewSet
+            End With
+        End Function
+
+        <Fact>
+        Public Sub WrongPassword_ClosesTheDialogWithoutYes()
+            MainScreen.Screen()
+            Ui.Log.Clear()
+            Dim frm = Open("1234")
+            Assert.True(frm.IsDisposed)
+            Assert.NotEqual(DialogResult.Yes, frm.DialogResult)
+            Assert.Contains("確認|パスワードが違います。処理を終了します。", Ui.Log)
+        End Sub
+
+        <Fact>
+        Public Sub RightPassword_F12StoresTheFields_AndTheScreenDefinitionKeepsThem()
+            Dim main = MainScreen.Screen()
+            Dim strFile = Path.Combine(gstrAPL_PATH, "INI", "H0501MH_売上入力.xml")
+            Dim bytShipped = File.ReadAllBytes(strFile)
+            Dim frm = Open("9999")
+            Try
+                Assert.True(frm.Visible)
+                frm.txtValue4.Text = "9"
+                Press(frm, Keys.F3)
+                Assert.Equal("", frm.txtValue4.Text)
+
+                frm.cmbUse2.SelectedIndex = 1
+                frm.cmbInit4.SelectedIndex = 1
+                frm.rbn7.Checked = True
+                frm.txtValue4.Text = "1002"
+                Press(frm, Keys.F12)
+                Assert.Equal(DialogResult.Yes, frm.DialogResult)
+                Dim strExpect = {"0,1,0,0", "1,0,0,1002", "1,1,1,"}
+                Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
+
+                Ui.Call(main, "subSaveMyXML")
+                Array.Clear(gudt項目Data, 0, gudt項目Data.Length)
+                Ui.Call(main, "subXml_画面定義_Read")
+                Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
+                Assert.False(main.grpPrint.Visible)
+            Finally
+                File.WriteAllBytes(strFile, bytShipped)
+                Ui.Call(main, "subXml_画面定義_Read")
+            End Try
+        End Sub
+
+    End Class
+
+End Namespace

@@ -394,9 +394,14 @@ Public Class GcMultiRow
         End If
     End Sub
 
+    ' Focus() from a handler of a control that was just disabled raises no Enter under Mono.
     Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
         MyBase.OnGotFocus(e)
-        If mctlEdit IsNot Nothing Then mctlEdit.Focus()
+        If mcllCur Is Nothing AndAlso RowCount > 0 Then
+            fncEnterNext(0, Nothing)
+        ElseIf mctlEdit IsNot Nothing Then
+            mctlEdit.Focus()
+        End If
     End Sub
 
     ' Leaving the grid validates the current cell; a cancel keeps the focus here.

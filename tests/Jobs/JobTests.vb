@@ -86,4 +86,48 @@ Public Class JobTests
         Assert.Equal(0, f.mrsMeisai.RowCount)
     End Sub
 
+    ' Registers a slip of two shirts for customer 1001 and returns its number.
+    Private Function RegisteredSlip() As Integer
+        Dim f = MainScreen.NewSlipWithNumber()
+        Dim denp = CInt(f.txtDenp.Text)
+        MainScreen.AddLine(f, "4900000000016", "2")
+        Ui.Press(f, Keys.F12)
+        Return denp
+    End Function
+
+    ' F7 or F8, then the slip's key typed and Enter on its number loads it.
+    Private Function LoadSlip(key As Keys, denp As Integer) As frmH0501MH
+        Dim f = MainScreen.Screen()
+        Ui.Press(f, key)
+        MainScreen.Type(f.txt顧客, "1001")
+        MainScreen.EnterSlipNumber(f, denp.ToString)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Job06_F7LoadsASlipAndF12UpdatesIt()
+        Dim denp = RegisteredSlip()
+        Dim f = LoadSlip(Keys.F7, denp)
+        Assert.Equal(modH0501MH.処理Mode.変更, genmMode)
+        Assert.Equal("シャツ", f.mrsMeisai(0, "JAN_NM").Value)
+        Assert.Equal("2,200", f.lblTotal.Text)
+        MainScreen.TypeCell(f, Nothing)
+        MainScreen.TypeCell(f, "3")
+        Assert.Equal("3,300", f.lblTotal.Text)
+        Ui.Press(f, Keys.F12)
+        Assert.Equal(3D, Ui.Num("SELECT SUM(KOSU) FROM URTZM WHERE DENP = :P0 AND DELDATE = 0", denp))
+        Assert.Equal(3300D, Ui.Num("SELECT DATA3 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0 AND DELDATE = 0", denp))
+    End Sub
+
+    <Fact>
+    Public Sub Job07_F8LoadsASlipAndF12DeletesIt()
+        Dim denp = RegisteredSlip()
+        Dim f = LoadSlip(Keys.F8, denp)
+        Assert.Equal(modH0501MH.処理Mode.削除, genmMode)
+        Assert.Equal(2, f.mrsMeisai.RowCount)
+        Ui.Press(f, Keys.F12)
+        Assert.Equal(0D, Ui.Num("SELECT COUNT(*) FROM URTZT WHERE DENP = :P0 AND DELDATE = 0", denp))
+        Assert.Equal(2D, Ui.Num("SELECT COUNT(*) FROM URTZT WHERE DENP = :P0", denp))
+    End Sub
+
 End Class

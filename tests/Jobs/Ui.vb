@@ -16,9 +16,9 @@ Public Module Ui
         If mBusy Then Return
         mBusy = True
         Try
-            For Each f As Form In New ArrayList(Application.OpenForms)
-                If f.Modal AndAlso f.Visible Then Answer(f)
-            Next
+            ' Only the topmost modal dialog is answered: one that opened another waits for it.
+            Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+            If top IsNot Nothing Then Answer(top)
         Finally
             mBusy = False
         End Try
@@ -85,7 +85,7 @@ Public Module Ui
 
     ''' <summary>Presses a key on the form (KeyPreview): F1..F24 go through the function-key panel.</summary>
     Public Sub Press(frm As Form, key As Keys)
-        [Call](frm, frm.GetType.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(m) m.Name.EndsWith("_KeyDown") AndAlso m.Name.StartsWith("frm")).Name, frm, New KeyEventArgs(key))
+        [Call](frm, frm.GetType.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(m) m.Name.EndsWith("_KeyDown") AndAlso m.Name.StartsWith("frm", StringComparison.OrdinalIgnoreCase)).Name, frm, New KeyEventArgs(key))
         Pump(50)
     End Sub
 

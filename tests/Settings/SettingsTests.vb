@@ -73,6 +73,7 @@ Namespace Settings
                 Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
                 Assert.False(main.grpPrint.Visible)
             Finally
+                frm.Dispose()
                 File.WriteAllBytes(strFile, bytShipped)
                 Ui.Call(main, "subXml_画面定義_Read")
             End Try

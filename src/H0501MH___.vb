@@ -514,7 +514,7 @@ Public Class frmH0501MH_会計
     Private Sub txtCredit_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCredit.Validated
 
         If txtCredit.Text <> "" Then
-            lblCreditNM.Text = fncGetNM_MyTable(gdtbCREDIT, fncCheck_CInt(txtCredit.Text))
+            fncChangeCreditSorce(fncCheck_CInt(txtTender.Text))
         End If
 
     End Sub

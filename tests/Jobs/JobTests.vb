@@ -104,6 +104,83 @@ Public Class JobTests
         Return f
     End Function
 
+    ' A slip marked for batch printing (print mode 1: the delivery note box ticked).
+    Private Function MarkedSlip() As Integer
+        Dim f = MainScreen.NewSlipWithNumber()
+        f.chkPrint.Checked = True
+        Dim denp = CInt(f.txtDenp.Text)
+        MainScreen.AddLine(f, "4900000000016", "2")
+        Ui.Press(f, Keys.F12)
+        Assert.Equal(1D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
+        Return denp
+    End Function
+
+    <Fact>
+    Public Sub Job08_F9ShowsTheMarkedSlipsAndPrintsThemToPdf()
+        Dim pdfDir = Printing.PrintTests.fncRunPrinter()
+        Dim denp = MarkedSlip()
+        Dim f = MainScreen.NewSlip()
+        Dim pages As Integer = 0
+        ' The viewer: F9 there (posted, so that the print dialog it opens is answered in turn).
+        Ui.Answers.Enqueue(Function(v)
+                               If Not TypeOf v Is frmViewH0501MH Then Return False
+                               pages = CType(v, frmViewH0501MH).Viewer1.Document.Pages.Count
+                               v.BeginInvoke(New Action(Sub() Ui.Call(v, "frmVieW_KeyDown", v, New KeyEventArgs(Keys.F9))))
+                               Return True
+                           End Function)
+        ' The print dialog: OK.
+        Ui.Answers.Enqueue(Function(d)
+                               If TypeOf d Is frmViewH0501MH Then Return False
+                               d.DialogResult = DialogResult.OK
+                               Return True
+                           End Function)
+        Dim since = Date.Now
+        Ui.Press(f, Keys.F9)
+        Assert.True(pages >= 1)
+        Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
+        Dim text As String = Nothing
+        For i = 1 To 60
+            text = IO.Directory.GetFiles(pdfDir, "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since.AddSeconds(-1)).Select(AddressOf Printing.PrintTests.fncPdfText).FirstOrDefault(Function(s) s.Contains(denp.ToString))
+            If text IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(text)
+        Assert.Contains("シャツ", text)
+    End Sub
+
+    <Fact>
+    Public Sub Job09_ShiftF3ClearsThePrintMarks()
+        Dim denp = MarkedSlip()
+        Dim f = MainScreen.NewSlip()
+        Ui.Press(f, Keys.F15)
+        Assert.Contains(Ui.Log, Function(l) l.StartsWith("確認|伝票印刷対象となっているデータを"))
+        Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
+    End Sub
+
+    <Fact>
+    Public Sub Job14_F3ClearsTheSlipAndF1ClosesAndSavesTheStaff()
+        Dim f = MainScreen.NewSlipWithNumber()
+        MainScreen.AddLine(f, "4900000000016", "2")
+        Ui.Press(f, Keys.F3)
+        Assert.Equal(0, f.mrsMeisai.RowCount)
+        Assert.Equal("0", f.lblTotal.Text)
+        Assert.Equal("", f.txt顧客.Text)
+        Assert.True(f.txt顧客.Enabled)
+
+        Dim ini = IO.Path.Combine(Application.StartupPath, "INI", "CommDB.xml")
+        Dim saved = IO.File.ReadAllBytes(ini)
+        Try
+            glngIni担当者 = 2
+            Ui.Press(f, Keys.F1)
+            Assert.True(f.IsDisposed OrElse Not f.Visible)
+            Assert.Contains("<Xml担当者>2</Xml担当者>", IO.File.ReadAllText(ini))
+        Finally
+            IO.File.WriteAllBytes(ini, saved)
+            glngIni担当者 = 1
+        End Try
+        Assert.Equal("1", MainScreen.Screen().CntHP.mcntHP_NAME(8))
+    End Sub
+
     <Fact>
     Public Sub Job06_F7LoadsASlipAndF12UpdatesIt()
         Dim denp = RegisteredSlip()

@@ -17,6 +17,7 @@ Public Class PaymentTests
             Assert.Equal("", fncInitDB())
         End If
         Ui.StartAnswering()
+        Ui.Log.Clear()
         genmMode = 処理Mode.新規
         ReDim gudtGoukei(1)
         gudtGoukei(1).lngTANTO = 1
@@ -62,8 +63,7 @@ Public Class PaymentTests
                       End Sub)
         Assert.Equal(DialogResult.Yes, frm.DialogResult)
         Assert.Equal(3, gudtGoukei.Length)
-        Assert.Equal(1, gudtGoukei(2).intDKUBN)
-        Assert.Equal(1100D, gudtGoukei(2).DecDATA1)
+        Assert.Equal({1D, 1100D}, {gudtGoukei(2).intDKUBN, gudtGoukei(2).DecDATA1})
     End Sub
 
     <Fact>
@@ -88,7 +88,6 @@ Public Class PaymentTests
                           Ui.Press(f, Keys.F6)
                           f.txtCredit.Text = "3"
                           f.txt回数.Focus()
-                          Ui.Pump(50)
                           f.txt回数.Text = "3"
                           Ui.Call(f, "txt回数_KeyDown", f.txt回数, New KeyEventArgs(Keys.Enter))
                           Assert.Equal("JCB", f.dgv会計.Rows(0).Cells("CREDIT_NM").Value)
@@ -105,15 +104,15 @@ Public Class PaymentTests
                           f.txtTender.Focus()
                           f.txtTender.Text = "3"
                           f.txtCredit.Focus()
+                          Assert.Equal("売掛", f.lblCredit.Text)
                           f.txtCredit.Text = "2"
                           f.txt回数.Focus()
-                          Ui.Pump(50)
                           Ui.Call(f, "txt回数_KeyDown", f.txt回数, New KeyEventArgs(Keys.Enter))
                           Assert.Equal("社員売掛", f.dgv会計.Rows(0).Cells("CREDIT_NM").Value)
                           Ui.Press(f, Keys.F12)
                       End Sub)
         Assert.Equal(DialogResult.Yes, frm.DialogResult)
-        Assert.Equal({3D, 2D, 1D}, {gudtGoukei(2).intDKUBN, gudtGoukei(2).DecDATA3, gudtGoukei(2).DecDATA4})
+        Assert.Equal({3D, 2D, 0D}, {gudtGoukei(2).intDKUBN, gudtGoukei(2).DecDATA3, gudtGoukei(2).DecDATA4})
     End Sub
 
     <Theory>
@@ -137,14 +136,18 @@ Public Class PaymentTests
     End Sub
 
     <Fact>
-    Public Sub DeletingAPaymentRowRestoresTheBalance()
-        Run(Sub(f)
-                Pay(f, "500", Keys.F7)
-                Assert.Equal("600", f.lbl残金額.Text)
-                Ui.Call(f, "dgv会計_CellClick", f.dgv会計, New DataGridViewCellEventArgs(5, 0))
-                Assert.Equal(0, f.dgv会計.RowCount)
-                Assert.Equal("1,100", f.lbl残金額.Text)
-            End Sub)
+    Public Sub DeletingAPaymentRowRestoresTheBalanceAndF1GoesBack()
+        Dim frm = Run(Sub(f)
+                          Pay(f, "500", Keys.F7)
+                          Assert.Equal("600", f.lbl残金額.Text)
+                          Ui.Call(f, "dgv会計_CellClick", f.dgv会計, New DataGridViewCellEventArgs(5, 0))
+                          Assert.Equal(0, f.dgv会計.RowCount)
+                          Assert.Equal("1,100", f.lbl残金額.Text)
+                          Ui.Press(f, Keys.F1)
+                          Assert.False(f.Visible)
+                      End Sub)
+        Assert.Equal(DialogResult.Cancel, frm.DialogResult)
+        Assert.Equal(2, gudtGoukei.Length)
     End Sub
 
     <Fact>

@@ -33,7 +33,7 @@ Namespace Printing
         End Sub
 
         ' Starts the printer if needed; the script prints the folder where the PDFs land.
-        Private Shared Function fncRunPrinter() As String
+        Friend Shared Function fncRunPrinter() As String
             Dim strRoot As String = AppDomain.CurrentDomain.BaseDirectory
             Do Until File.Exists(Path.Combine(strRoot, "tools", "printer.sh"))
                 strRoot = Path.GetDirectoryName(strRoot.TrimEnd("/"c))
@@ -41,7 +41,7 @@ Namespace Printing
             Return fncExec("bash", Path.Combine(strRoot, "tools", "printer.sh")).Trim().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Last()
         End Function
 
-        Private Shared Function fncPdfText(ByVal strFile As String) As String
+        Friend Shared Function fncPdfText(ByVal strFile As String) As String
             Return fncExec("pdftotext", "-layout """ & strFile & """ -")
         End Function
 

@@ -50,11 +50,16 @@ Public Class JobTests
         f = NewHeader("1009")
         Assert.Contains(Ui.Log, Function(l) l.Contains("は削除されています"))
         Ui.Log.Clear()
-        MainScreen.EnterSlipNumber(f, "901")
+        MainScreen.EnterSlipNumber(f, "1")
         Assert.Contains("確認|得意先コードの登録がありません", Ui.Log)
 
+        MainScreen.Type(f.txtDDate, Format(Today.AddYears(-1), "yyyy/MM/dd"))
+        Assert.Contains(Ui.Log, Function(l) l.StartsWith("確認|売上ロック日 "))
+        Assert.True(f.txtDDate.Focused)
+
+        Dim denp = RegisteredSlip()
         f = NewHeader()
-        MainScreen.EnterSlipNumber(f, "901")
+        MainScreen.EnterSlipNumber(f, denp.ToString)
         Assert.Contains(Ui.Log, Function(l) l.StartsWith("確認|既にこの伝票はあります"))
         Assert.Equal(0, f.mrsMeisai.RowCount)
     End Sub
@@ -83,6 +88,33 @@ Public Class JobTests
         Assert.Equal(2750D, Ui.Num("SELECT DATA3 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0 AND DELDATE = 0", denp))
         Assert.Equal(2750D, Ui.Num("SELECT SUM(DATA1) FROM URTZT WHERE DENP = :P0 AND DKUBN = 1 AND DELDATE = 0", denp))
         Assert.Equal("", f.txtDenp.Text)
+        Assert.Equal(0, f.mrsMeisai.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub Job05_F5PaysByCreditAndRegistersTheSlipWithItsPaymentRow()
+        Dim f = MainScreen.NewSlipWithNumber()
+        Dim denp = CInt(f.txtDenp.Text)
+        MainScreen.AddLine(f, "4900000000016", "1")
+        Ui.Answers.Enqueue(Function(d)
+                               Dim pay = TryCast(d, frmH0501MH_会計)
+                               If pay Is Nothing Then Return False
+                               Assert.Equal("1,100", pay.lbl残金額.Text)
+                               ' F6 credit: card 3, 3 instalments, Enter adds the row; F12 at zero balance.
+                               pay.txt金額.Text = "1,100"
+                               Ui.Press(pay, Keys.F6)
+                               pay.txtCredit.Text = "3"
+                               Ui.Call(pay, "txtCredit_Validated", pay.txtCredit, EventArgs.Empty)
+                               pay.txt回数.Text = "3"
+                               Ui.Call(pay, "txt回数_KeyDown", pay.txt回数, New KeyEventArgs(Keys.Enter))
+                               Assert.Equal("0", pay.lbl残金額.Text)
+                               Ui.Press(pay, Keys.F12)
+                               Return True
+                           End Function)
+        Ui.Press(f, Keys.F5)
+        Assert.Equal(1100D, Ui.Num("SELECT DATA1 FROM URTZT WHERE DENP = :P0 AND DKUBN = 2 AND DELDATE = 0", denp))
+        Assert.Equal(3D, Ui.Num("SELECT DATA3 FROM URTZT WHERE DENP = :P0 AND DKUBN = 2 AND DELDATE = 0", denp))
+        Assert.Equal(3D, Ui.Num("SELECT DATA4 FROM URTZT WHERE DENP = :P0 AND DKUBN = 2 AND DELDATE = 0", denp))
         Assert.Equal(0, f.mrsMeisai.RowCount)
     End Sub
 

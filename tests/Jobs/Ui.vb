@@ -10,25 +10,50 @@ Public Module Ui
     ''' <summary>Handlers for the next modal dialogs, in order; each returns True once it has answered.</summary>
     Public ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private WithEvents mTimer As New Timer With {.Interval = 50}
-    Private mBusy As Boolean
+    ' The dialogs whose handler is running; a handler may open further dialogs, answered in turn.
+    Private ReadOnly mHandling As New HashSet(Of Form)
+    Private ReadOnly mRunning As New HashSet(Of Func(Of Form, Boolean))
+    Private mFailure As Exception
 
     Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
-        If mBusy Then Return
-        mBusy = True
-        Try
-            ' Only the topmost modal dialog is answered: one that opened another waits for it.
-            Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-            If top IsNot Nothing Then Answer(top)
-        Finally
-            mBusy = False
-        End Try
+        ' Only the topmost modal dialog is answered: one that opened another waits for it.
+        Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If top Is Nothing OrElse Not mHandling.Add(top) Then Return
+        ' Answered from a posted message, not inside the tick: Mono fires no tick while one runs,
+        ' and a handler may open further dialogs that need answers.
+        top.BeginInvoke(New Action(Sub()
+                                       Try
+                                           Answer(top)
+                                       Finally
+                                           mHandling.Remove(top)
+                                       End Try
+                                   End Sub))
     End Sub
 
     Private Sub Answer(f As Form)
         Dim text = TryCast(GetField(f, "msgbox_text"), String)
         Log.Add(f.Text & "|" & If(text, f.GetType.Name))
-        If Answers.Count > 0 AndAlso Answers.Peek()(f) Then
-            Answers.Dequeue()
+        ' The first queued handler that is not already running (a handler may drive its dialog into
+        ' further dialogs) gets the dialog; once it answers, it leaves the queue.
+        Dim h = Answers.FirstOrDefault(Function(x) Not mRunning.Contains(x))
+        Dim blnDone As Boolean = False
+        If h IsNot Nothing Then
+            mRunning.Add(h)
+            Try
+                blnDone = h(f)
+            Catch ex As Exception
+                ' A failed assertion in a handler closes its dialog and fails the test at the next Pump.
+                mFailure = If(mFailure, ex)
+                f.DialogResult = DialogResult.Cancel
+                blnDone = True
+            Finally
+                mRunning.Remove(h)
+            End Try
+        End If
+        If blnDone Then
+            Dim rest = Answers.Where(Function(x) x IsNot h).ToList()
+            Answers.Clear()
+            rest.ForEach(AddressOf Answers.Enqueue)
         ElseIf f.Modal AndAlso f.Visible Then
             ' A message box takes Yes or OK; any other dialog is cancelled.
             If text Is Nothing Then
@@ -52,6 +77,11 @@ Public Module Ui
             Application.DoEvents()
             Threading.Thread.Sleep(5)
         Loop While Date.Now < t
+        If mFailure IsNot Nothing Then
+            Dim ex = mFailure
+            mFailure = Nothing
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex).Throw()
+        End If
     End Sub
 
     Private Function Find(t As Type, name As String, args As Object()) As MethodInfo

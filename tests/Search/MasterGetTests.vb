@@ -3,6 +3,12 @@ Imports Xunit
 
 Namespace Search
 
+    ' Runs alone, after the parallel tests: its dialog test must not share the display with other forms.
+    <CollectionDefinition("SearchDialog", DisableParallelization:=True)>
+    Public Class SearchDialogCollection
+    End Class
+
+    <Collection("SearchDialog")>
     Public Class MasterGetTests
         Implements IDisposable
 
@@ -59,16 +65,15 @@ Namespace Search
 
         ' Shows the dialog, types strText into its narrowing box and presses keyPress once it is up.
         Private Sub subShow(ByVal strText As String, ByVal keyPress As Keys)
-            Dim tmr As New Timer With {.Interval = 300}
-            AddHandler tmr.Tick, Sub()
-                                     tmr.Stop()
-                                     Dim txt As Control = mfrm.Controls.OfType(Of TextBox).Single()
-                                     txt.Text = strText
-                                     mfrm.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(keyPress), IntPtr.Zero))
-                                 End Sub
-            tmr.Start()
+            Ui.StartAnswering()
+            Ui.Answers.Enqueue(Function(f)
+                                   If f IsNot mfrm Then Return False
+                                   Dim txt As Control = mfrm.Controls.OfType(Of TextBox).Single()
+                                   txt.Text = strText
+                                   mfrm.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(keyPress), IntPtr.Zero))
+                                   Return True
+                               End Function)
             mfrm.ShowDialog()
-            tmr.Dispose()
         End Sub
 
         <Fact>

@@ -189,6 +189,87 @@ Public Class JobTests
         Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
     End Sub
 
+    ' The staff search: narrows by the name typed and picks with Enter.
+    Private Function PickStaff(name As String) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is frmMASTER_GET.mfrmMASTER_GET Then Return False
+                   Dim txt = d.Controls.OfType(Of TextBox).First()
+                   txt.Text = name
+                   d.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+                   Return True
+               End Function
+    End Function
+
+    ' The password box: the number typed and Enter.
+    Private Function TypePassword(password As String) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is cls共通.mFrmPassWord Then Return False
+                   d.Controls.OfType(Of TextBox).First().Text = password
+                   Ui.Call(d, "mFrmPassWord_KeyDown", d, New KeyEventArgs(Keys.Enter))
+                   Return True
+               End Function
+    End Function
+
+    <Fact>
+    Public Sub Job11_ShiftF1ChangesTheStaffAfterThePassword()
+        Dim f = MainScreen.NewSlip()
+        Try
+            ' A wrong password is refused and the search opens again; the right one is taken.
+            Ui.Answers.Enqueue(PickStaff("佐藤"))
+            Ui.Answers.Enqueue(TypePassword("9999"))
+            Ui.Answers.Enqueue(PickStaff("佐藤"))
+            Ui.Answers.Enqueue(TypePassword("1234"))
+            Ui.Press(f, Keys.F13)
+            Assert.Contains("確認|パスワードが違います。担当者入力できません", Ui.Log)
+            Assert.Equal("2", f.CntHP.mcntHP_NAME(8))
+            Assert.Equal("佐藤 花子", f.CntHP.mcntHP_NAME(9))
+            Assert.Equal(2L, glngIni担当者)
+        Finally
+            Ui.Answers.Clear()
+            Ui.Answers.Enqueue(PickStaff("山田"))
+            Ui.Press(f, Keys.F13)
+        End Try
+        Assert.Equal(1L, glngIni担当者)
+    End Sub
+
+    ' The rows a history dialog lists, read when it opens; then Escape closes it.
+    Private Function ReadHistory(Of T As Form)(rows As List(Of Integer)) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is T Then Return False
+                   Dim grids As New List(Of Control)({d})
+                   For i = 0 To Integer.MaxValue
+                       If i >= grids.Count Then Exit For
+                       grids.AddRange(grids(i).Controls.Cast(Of Control))
+                   Next
+                   rows.AddRange(grids.OfType(Of DataGridView).Select(Function(g) g.Rows.Count))
+                   d.PreProcessMessage(Message.Create(d.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
+                   Return Not d.Visible
+               End Function
+    End Function
+
+    <Fact>
+    Public Sub Job12_ShiftF7ShowsTheSalesOfTheLastProductCode()
+        RegisteredSlip()
+        Dim f = MainScreen.NewSlipWithNumber()
+        MainScreen.AddLine(f, "4900000000016", "1")
+        Dim rows As New List(Of Integer)
+        Ui.Answers.Enqueue(ReadHistory(Of Frm商品売上履歴.mFrm商品売上履歴)(rows))
+        Ui.Press(f, Keys.F19)
+        Assert.Equal(4900000000016L, glngMrsJAN)
+        Assert.True(rows.Count > 0 AndAlso rows(0) >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub Job13_ShiftF8ShowsTheSlipsOfTheCustomer()
+        RegisteredSlip()
+        Dim f = MainScreen.NewSlip()
+        MainScreen.Type(f.txt顧客, "1001")
+        Dim rows As New List(Of Integer)
+        Ui.Answers.Enqueue(ReadHistory(Of Frm顧客売上履歴.mFrm顧客売上履歴)(rows))
+        Ui.Press(f, Keys.F20)
+        Assert.True(rows.Count > 0 AndAlso rows(0) >= 1)
+    End Sub
+
     <Fact>
     Public Sub Job14_F3ClearsTheSlipAndF1ClosesAndSavesTheStaff()
         Dim f = MainScreen.NewSlipWithNumber()

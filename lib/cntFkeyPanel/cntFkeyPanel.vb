@@ -92,8 +92,10 @@ Public Class cntFkeyPanel
         If mcntFPintF_FUNC(intKey) Then RaiseEvent cntFkey_Down(intKey)
     End Sub
 
-    Protected Overrides Sub OnResize(e As EventArgs)
-        MyBase.OnResize(e)
+    ' Laid out in OnLayout, after the form's auto-scaling has scaled this panel and its buttons.
+    Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+        MyBase.OnLayout(e)
+        If mbtnKey(12) Is Nothing Then Return
         Dim intW As Integer = (Width - 8) \ 12
         Dim intTop As Integer = Height \ 3
         mlblMsg.SetBounds(2, 2, Width - 4 - intW * 3, intTop - 4)

@@ -30,16 +30,20 @@ Public Class cntHeadPanel
         Refresh()
     End Sub
 
-    Protected Overrides Sub OnResize(e As EventArgs)
-        MyBase.OnResize(e)
+    ' Laid out in OnLayout, after the form's auto-scaling has scaled this panel and its labels.
+    Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+        MyBase.OnLayout(e)
+        If mlblName(9) Is Nothing Then Return
         Dim intH As Integer = Height \ 2
         Dim intW As Integer = (Width - 8) \ 10
         mlblName(0).SetBounds(4, 0, Width - 8 - intW * 3, intH)
         mlblName(1).SetBounds(Width - 4 - intW * 3, 0, intW * 3, intH \ 2)
         mlblName(2).SetBounds(Width - 4 - intW * 3, intH \ 2, intW * 3, intH \ 2)
-        '2 段目: 店舗 (項目名・値)、端末、担当者 (各幅 1) と担当者名 (幅 4)
+        '2 段目 (右 2/3、左は画面のプリンター・処理区分の欄): 店舗・端末・担当者 (項目名・値) と担当者名 (幅 2)
+        Dim intX As Integer = Width \ 3
+        Dim intC As Integer = (Width - intX - 4) \ 8
         For i As Integer = 3 To 9
-            mlblName(i).SetBounds(4 + (i - 3) * intW, intH, If(i = 9, intW * 4, intW), Height - intH)
+            mlblName(i).SetBounds(intX + (i - 3) * intC, intH, If(i = 9, intC * 2, intC), Height - intH)
         Next
     End Sub
 

@@ -1,6 +1,6 @@
 #!/bin/bash
 # Starts the MariaDB server (sql_mode=ORACLE) that stands in for Oracle, and creates + loads the
-# database when it does not exist.  bash db/start.sh [--reset | --stop]
+# database (db/schema.sql, then db/sample.sql) when it does not exist.  bash db/start.sh [--reset | --stop]
 # Connection: the Xmlオラクル string of src/INI/CommDB.xml or $H0501MH_COMMDB (Server=..;Port=..;Database=..;User ID=..;Password=..).
 # Data, socket and log in $H0501MH_DBDIR (default /tmp/h0501mh-mariadb).
 set -u
@@ -56,7 +56,7 @@ CREATE OR REPLACE USER '$DBUSER'@'localhost' IDENTIFIED BY '$DBPASS';
 GRANT ALL ON \`$DB\`.* TO '$DBUSER'@'%';
 GRANT ALL ON \`$DB\`.* TO '$DBUSER'@'localhost';
 SQL
-    for f in "$ROOT"/db/schema/*.sql "$ROOT"/db/sample/*.sql; do
+    for f in "$ROOT"/db/schema.sql "$ROOT"/db/sample.sql; do
         [ -f "$f" ] || continue
         asroot "$DB" < "$f" || { echo "db/start.sh: loading ${f#$ROOT/} failed" >&2; asroot -e "DROP DATABASE \`$DB\`"; exit 1; }
     done

@@ -310,10 +310,22 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07_F8LoadsASlipAndF12DeletesIt()
+    Public Sub Job07_F8LoadsASlipFoundByF11AndF12DeletesIt()
         Dim denp = RegisteredSlip()
-        Dim f = LoadSlip(Keys.F8, denp)
+        Dim f = MainScreen.Screen()
+        Ui.Press(f, Keys.F8)
+        ' F11: the slip search, narrowed by the number typed, Enter picks it and the slip loads.
+        Ui.Answers.Enqueue(Function(d)
+                               If Not TypeOf d Is frmSK_DENP_GET.mFrmSK_DENP_GET Then Return False
+                               Dim txt = d.Controls.OfType(Of TextBox).First()
+                               txt.Text = denp.ToString
+                               d.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+                               Return True
+                           End Function)
+        Ui.Press(f, Keys.F11)
         Assert.Equal(modH0501MH.処理Mode.削除, genmMode)
+        Assert.Equal(denp.ToString, f.txtDenp.Text)
+        Assert.Equal("1001", f.txt顧客.Text)
         Assert.Equal(2, f.mrsMeisai.RowCount)
         Ui.Press(f, Keys.F12)
         Assert.Equal(0D, Ui.Num("SELECT COUNT(*) FROM URTZT WHERE DENP = :P0 AND DELDATE = 0", denp))

@@ -10,14 +10,19 @@ Namespace Settings
     <Collection("Forms")>
     Public Class SettingsTests
 
-        ' Opens the dialog and answers its password dialog with the number typed and Enter.
+        ' The password dialog: the number typed and Enter.
+        Private Shared Function TypePassword(strPass As String) As Func(Of Form, Boolean)
+            Return Function(f)
+                       If Not TypeOf f Is cls共通.mFrmPassWord Then Return False
+                       f.Controls.OfType(Of TextBox).Single().Text = strPass
+                       Ui.Call(f, "mFrmPassWord_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                       Return True
+                   End Function
+        End Function
+
+        ' Opens the dialog on its own; its password dialog is answered with strPass.
         Private Function Open(strPass As String) As frmH0501MH_設定
-            Ui.Answers.Enqueue(Function(f)
-                                   If Not TypeOf f Is cls共通.mFrmPassWord Then Return False
-                                   f.Controls.OfType(Of TextBox).Single().Text = strPass
-                                   Ui.Call(f, "mFrmPassWord_KeyDown", f, New KeyEventArgs(Keys.Enter))
-                                   Return True
-                               End Function)
+            Ui.Answers.Enqueue(TypePassword(strPass))
             Dim frm As New frmH0501MH_設定
             frm.Show()
             Ui.Pump(300)
@@ -47,35 +52,39 @@ Namespace Settings
         End Sub
 
         <Fact>
-        Public Sub RightPassword_F12StoresTheFields_AndTheScreenDefinitionKeepsThem()
-            Dim main = MainScreen.Screen()
+        Public Sub Job10_ShiftF5StoresTheFields_SavesTheScreenDefinition_AndTheScreenFollows()
+            Dim main = MainScreen.NewSlip()
             Dim strFile = Path.Combine(gstrAPL_PATH, "INI", "H0501MH_売上入力.xml")
             Dim bytShipped = File.ReadAllBytes(strFile)
-            Dim frm = Open("9999")
+            Dim strExpect = {"0,1,0,0", "1,0,0,1002", "1,1,1,"}
             Try
-                Assert.True(frm.Visible)
-                frm.txtValue4.Text = "9"
-                Press(frm, Keys.F3)
-                Assert.Equal("", frm.txtValue4.Text)
-
-                frm.cmbUse2.SelectedIndex = 1
-                frm.cmbInit4.SelectedIndex = 1
-                frm.rbn7.Checked = True
-                frm.txtValue4.Text = "1002"
-                Press(frm, Keys.F12)
-                Assert.Equal(DialogResult.Yes, frm.DialogResult)
-                Dim strExpect = {"0,1,0,0", "1,0,0,1002", "1,1,1,"}
+                Ui.Answers.Enqueue(TypePassword("9999"))
+                Ui.Answers.Enqueue(Function(f)
+                                       Dim frm = TryCast(f, frmH0501MH_設定)
+                                       If frm Is Nothing Then Return False
+                                       frm.txtValue4.Text = "9"
+                                       Press(frm, Keys.F3)
+                                       Assert.Equal("", frm.txtValue4.Text)
+                                       frm.cmbUse2.SelectedIndex = 1
+                                       frm.cmbInit4.SelectedIndex = 1
+                                       frm.rbn7.Checked = True
+                                       frm.txtValue4.Text = "1002"
+                                       Press(frm, Keys.F12)
+                                       Return True
+                                   End Function)
+                Ui.Press(main, Keys.F17)
                 Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
+                Assert.False(main.grpPrint.Visible)
+                Assert.Equal("1002", main.txt顧客.Text)
+                Assert.Contains("    1002,", File.ReadAllText(strFile))
 
-                Ui.Call(main, "subSaveMyXML")
                 Array.Clear(gudt項目Data, 0, gudt項目Data.Length)
                 Ui.Call(main, "subXml_画面定義_Read")
                 Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
-                Assert.False(main.grpPrint.Visible)
             Finally
-                frm.Dispose()
                 File.WriteAllBytes(strFile, bytShipped)
                 Ui.Call(main, "subXml_画面定義_Read")
+                Ui.Press(main, Keys.F3)
             End Try
         End Sub
 

@@ -495,6 +495,7 @@ Partial Public Class frmH0501MH
         Dim dec入力値引 As Decimal
         Dim dec消費税 As Decimal
         Dim dec外売り上げ As Decimal
+        Dim dec売上累計, dec按分累計, dec按分額 As Decimal
         Dim strHINBAN As String
         ' Byte limit applied to the color and size names below.
         Dim intCheckTANNO As Integer = 10
@@ -547,6 +548,13 @@ Partial Public Class frmH0501MH
             End If
             gudtMeisai(lngR).intKYKSO = modMyTool.fncCheck_CInt(txt客層.Text)
             gudtMeisai(lngR).lngTANTO = modMyTool.fncCheck_CLng(txtTanto.Text)
+            '小計値引を売上額の累計比で按分 (端数は累計で吸収)
+            If gudtMeisai(lngR).intchkDelete = 0 AndAlso dec入力値引 <> 0 Then
+                dec売上累計 += If(gudtMeisai(lngR).intTAXKUBN = 0, gudtMeisai(lngR).decURKEN, gudtMeisai(lngR).decURKES)
+                dec按分額 = Int(dec小計値引 * dec売上累計 / dec入力値引) - dec按分累計
+                dec按分累計 += dec按分額
+                Call subReSetMeisai(gudtMeisai(lngR), dec按分額)
+            End If
             '■バラデータ生成
             If gudtMeisai(lngR).intMKUBN = 1 AndAlso _
                     gudtMeisai(lngR).intchkDelete = 0 AndAlso _

@@ -259,8 +259,8 @@ Partial Public Class frmH0501MH
 
         With gobjURTZ.mudtT(intIndex)
             lblTkosu.Text = Format(.DecDATA2, "##,###,###,##0")
-            ' Net sales is shown as the total minus the tax plus DecDATA6, the subtotal discount.
-            lblTURkei.Text = Format(.DecDATA3 - (.DecDATA10) + .DecDATA6, "##,###,###,##0")
+            ' Net sales is the total minus the tax plus the subtotal discount (DecDATA6 holds it negated).
+            lblTURkei.Text = Format(.DecDATA3 - (.DecDATA10) - .DecDATA6, "##,###,###,##0")
             '消費税 
             lblTtax.Text = Format(.DecDATA10, "##,###,###,##0")
             '合計

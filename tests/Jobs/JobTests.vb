@@ -149,7 +149,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job08_F9ShowsTheMarkedSlipsAndPrintsThemToPdf()
-        Dim pdfDir = Printing.PrintTests.fncRunPrinter()
+        Dim pdfDir = Ui.RunPrinter()
         Dim denp = MarkedSlip()
         Dim f = MainScreen.NewSlip()
         Dim pages As Integer = 0
@@ -172,7 +172,7 @@ Public Class JobTests
         Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
         Dim text As String = Nothing
         For i = 1 To 60
-            text = IO.Directory.GetFiles(pdfDir, "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since.AddSeconds(-1)).Select(AddressOf Printing.PrintTests.fncPdfText).FirstOrDefault(Function(s) s.Contains(denp.ToString))
+            text = IO.Directory.GetFiles(pdfDir, "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since.AddSeconds(-1)).Select(AddressOf Ui.PdfText).FirstOrDefault(Function(s) s.Contains(denp.ToString))
             If text IsNot Nothing Then Exit For
             Threading.Thread.Sleep(500)
         Next

@@ -129,6 +129,27 @@ Public Module Ui
         End Using
     End Function
 
+    ''' <summary>Starts the printer (tools/printer.sh) if needed and returns the folder where its PDFs land.</summary>
+    Public Function RunPrinter() As String
+        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(root, "tools", "printer.sh"))
+            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
+        Loop
+        Return Exec("bash", IO.Path.Combine(root, "tools", "printer.sh")).Trim().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Last()
+    End Function
+
+    Public Function PdfText(file As String) As String
+        Return Exec("pdftotext", "-layout """ & file & """ -")
+    End Function
+
+    Private Function Exec(exe As String, args As String) As String
+        Using prc As Process = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim out As String = prc.StandardOutput.ReadToEnd()
+            prc.WaitForExit()
+            Return out
+        End Using
+    End Function
+
     Public Function Num(sql As String, ParamArray binds As Object()) As Decimal
         Return CDec(Scalar(sql, binds))
     End Function

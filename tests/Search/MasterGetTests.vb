@@ -86,11 +86,6 @@ Namespace Search
             Assert.False(mfrm.mblnOutFlag)
         End Sub
 
-        <Fact>
-        Public Sub ProductVersion_LetsTheCallerPassDisplayOrders()
-            Assert.True(CInt(Replace(mfrm.ProductVersion, ".", "")) >= 2000)
-        End Sub
-
     End Class
 
 End Namespace

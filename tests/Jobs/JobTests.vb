@@ -170,15 +170,38 @@ Public Class JobTests
         Ui.Press(f, Keys.F9)
         Assert.True(pages >= 1)
         Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
-        Dim text As String = Nothing
-        For i = 1 To 60
-            text = IO.Directory.GetFiles(pdfDir, "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since.AddSeconds(-1)).Select(AddressOf Ui.PdfText).FirstOrDefault(Function(s) s.Contains(denp.ToString))
-            If text IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
+        Dim text = PrintedPdf(pdfDir, since, denp)
         Assert.NotNull(text)
         Assert.Contains("シャツ", text)
     End Sub
+
+    <Fact>
+    Public Sub Job04_InPrintModeElevenF12PrintsTheSlipAtOnce()
+        Dim pdfDir = Ui.RunPrinter()
+        Dim f = MainScreen.NewSlipWithNumber()
+        Dim denp = CInt(f.txtDenp.Text)
+        Dim since = Date.Now
+        gintPrintMode = 11
+        Try
+            f.chkPrint.Checked = True
+            MainScreen.AddLine(f, "4900000000023", "3")
+            Ui.Press(f, Keys.F12)
+        Finally
+            gintPrintMode = 1
+        End Try
+        Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
+        Assert.NotNull(PrintedPdf(pdfDir, since, denp))
+    End Sub
+
+    ' The text of the first PDF printed since the given time that holds the slip number.
+    Private Function PrintedPdf(pdfDir As String, since As Date, denp As Integer) As String
+        For i = 1 To 60
+            Dim text = IO.Directory.GetFiles(pdfDir, "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since.AddSeconds(-1)).Select(AddressOf Ui.PdfText).FirstOrDefault(Function(s) s.Contains(denp.ToString))
+            If text IsNot Nothing Then Return text
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
 
     <Fact>
     Public Sub Job09_ShiftF3ClearsThePrintMarks()

@@ -549,6 +549,11 @@ Partial Public Class frmH0501MH
             gudtMeisai(lngR).intKYKSO = modMyTool.fncCheck_CInt(txt客層.Text)
             gudtMeisai(lngR).lngTANTO = modMyTool.fncCheck_CLng(txtTanto.Text)
             '小計値引を売上額の累計比で按分 (端数は累計で吸収)
+            '読込んだ伝票の行は前回の按分額を戻してから按分する
+            If gudtMeisai(lngR).decSKEIANBN <> 0 Then
+                Call subReSetMeisai(gudtMeisai(lngR), -gudtMeisai(lngR).decSKEIANBN)
+                gudtMeisai(lngR).decSKEIANBN = 0
+            End If
             If gudtMeisai(lngR).intchkDelete = 0 AndAlso dec入力値引 <> 0 Then
                 dec売上累計 += If(gudtMeisai(lngR).intTAXKUBN = 0, gudtMeisai(lngR).decURKEN, gudtMeisai(lngR).decURKES)
                 dec按分額 = Int(dec小計値引 * dec売上累計 / dec入力値引) - dec按分累計

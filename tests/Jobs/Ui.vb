@@ -31,6 +31,9 @@ Public Module Ui
     End Sub
 
     Private Sub Answer(f As Form)
+        ' The program drops its dialogs without Dispose; under Mono the finalizer of such a form
+        ' lays out its owner on the finalizer thread and fails there, so they are not finalized.
+        GC.SuppressFinalize(f)
         Dim text = TryCast(GetField(f, "msgbox_text"), String)
         Log.Add(f.Text & "|" & If(text, f.GetType.Name))
         ' The first queued handler that is not already running (a handler may drive its dialog into

@@ -101,6 +101,9 @@ Namespace Lines
             MainScreen.Type(f.txt顧客, "1001")
             MainScreen.EnterSlipNumber(f, denp.ToString)
             Assert.Equal({"2,500", "101", "2,649"}, {f.lblTURkei.Text, f.txt小計値引.Text, f.lblTotal.Text})
+            ' F12 on the loaded slip spreads the discount once, not again on top of the stored shares.
+            Ui.Press(f, Keys.F12)
+            Assert.Equal({2649D, 101D, 2399D}, {T("DATA3", denp), M("SUM(SKEIANBN)", denp), M("SUM(URKEI)", denp)})
         End Sub
 
         <Fact>

@@ -218,17 +218,7 @@ Public Class JobTests
                    If Not TypeOf d Is frmMASTER_GET.mfrmMASTER_GET Then Return False
                    Dim txt = d.Controls.OfType(Of TextBox).First()
                    txt.Text = name
-                   d.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
-                   Return True
-               End Function
-    End Function
-
-    ' The password box: the number typed and Enter.
-    Private Function TypePassword(password As String) As Func(Of Form, Boolean)
-        Return Function(d)
-                   If Not TypeOf d Is cls共通.mFrmPassWord Then Return False
-                   d.Controls.OfType(Of TextBox).First().Text = password
-                   Ui.Call(d, "mFrmPassWord_KeyDown", d, New KeyEventArgs(Keys.Enter))
+                   Ui.SendKey(d, txt, Keys.Enter)
                    Return True
                End Function
     End Function
@@ -239,9 +229,9 @@ Public Class JobTests
         Try
             ' A wrong password is refused and the search opens again; the right one is taken.
             Ui.Answers.Enqueue(PickStaff("佐藤"))
-            Ui.Answers.Enqueue(TypePassword("9999"))
+            Ui.Answers.Enqueue(MainScreen.TypePassword("9999"))
             Ui.Answers.Enqueue(PickStaff("佐藤"))
-            Ui.Answers.Enqueue(TypePassword("1234"))
+            Ui.Answers.Enqueue(MainScreen.TypePassword("1234"))
             Ui.Press(f, Keys.F13)
             Assert.Contains("確認|パスワードが違います。担当者入力できません", Ui.Log)
             Assert.Equal("2", f.CntHP.mcntHP_NAME(8))
@@ -265,7 +255,7 @@ Public Class JobTests
                        grids.AddRange(grids(i).Controls.Cast(Of Control))
                    Next
                    rows.AddRange(grids.OfType(Of DataGridView).Select(Function(g) g.Rows.Count))
-                   d.PreProcessMessage(Message.Create(d.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
+                   Ui.SendKey(d, d, Keys.Escape)
                    Return Not d.Visible
                End Function
     End Function
@@ -342,7 +332,7 @@ Public Class JobTests
                                If Not TypeOf d Is frmSK_DENP_GET.mFrmSK_DENP_GET Then Return False
                                Dim txt = d.Controls.OfType(Of TextBox).First()
                                txt.Text = denp.ToString
-                               d.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+                               Ui.SendKey(d, txt, Keys.Enter)
                                Return True
                            End Function)
         Ui.Press(f, Keys.F11)

@@ -50,7 +50,7 @@ Public Module MainScreen
         If f.mrsMeisai.EditingControl Is Nothing Then Throw New InvalidOperationException("no cell in edit; active: " & If(f.ActiveControl Is Nothing, "-", f.ActiveControl.Name) & " current: " & If(f.mrsMeisai.CurrentCell Is Nothing, "-", f.mrsMeisai.CurrentCell.Name) & " focused: " & f.mrsMeisai.Focused)
         Dim ctl = f.mrsMeisai.EditingControl
         If value IsNot Nothing Then ctl.Text = value
-        ctl.PreProcessMessage(Message.Create(ctl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+        Ui.SendKey(ctl, ctl, Keys.Enter)
         Ui.Pump(50)
     End Sub
 
@@ -71,5 +71,15 @@ Public Module MainScreen
         TypeCell(f, Nothing)
         TypeCell(f, Nothing)
     End Sub
+
+    ' The password box (cls共通.mFrmPassWord): the number typed and Enter.
+    Public Function TypePassword(password As String) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is cls共通.mFrmPassWord Then Return False
+                   d.Controls.OfType(Of TextBox).Single().Text = password
+                   Ui.Call(d, "mFrmPassWord_KeyDown", d, New KeyEventArgs(Keys.Enter))
+                   Return True
+               End Function
+    End Function
 
 End Module

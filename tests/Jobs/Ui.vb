@@ -122,6 +122,11 @@ Public Module Ui
         Pump(50)
     End Sub
 
+    ' A key pressed on a control as the keyboard sends it (WM_KEYDOWN through target's PreProcessMessage).
+    Public Sub SendKey(target As Control, focused As Control, key As Keys)
+        target.PreProcessMessage(Message.Create(focused.Handle, &H100, New IntPtr(key), IntPtr.Zero))
+    End Sub
+
     ''' <summary>Runs a SQL query against the program's database and returns the first value.</summary>
     Public Function Scalar(sql As String, ParamArray binds As Object()) As Object
         Using cmd As New Oracle.DataAccess.Client.OracleCommand(sql, H0501MH.modH0501MH.gobjCommDB.mcnnMate)

@@ -70,7 +70,7 @@ Namespace Search
                                    If f IsNot mfrm Then Return False
                                    Dim txt As Control = mfrm.Controls.OfType(Of TextBox).Single()
                                    txt.Text = strText
-                                   mfrm.PreProcessMessage(Message.Create(txt.Handle, &H100, New IntPtr(keyPress), IntPtr.Zero))
+                                   Ui.SendKey(mfrm, txt, keyPress)
                                    Return True
                                End Function)
             mfrm.ShowDialog()

@@ -10,19 +10,9 @@ Namespace Settings
     <Collection("Forms")>
     Public Class SettingsTests
 
-        ' The password dialog: the number typed and Enter.
-        Private Shared Function TypePassword(strPass As String) As Func(Of Form, Boolean)
-            Return Function(f)
-                       If Not TypeOf f Is cls共通.mFrmPassWord Then Return False
-                       f.Controls.OfType(Of TextBox).Single().Text = strPass
-                       Ui.Call(f, "mFrmPassWord_KeyDown", f, New KeyEventArgs(Keys.Enter))
-                       Return True
-                   End Function
-        End Function
-
         ' Opens the dialog on its own; its password dialog is answered with strPass.
         Private Function Open(strPass As String) As frmH0501MH_設定
-            Ui.Answers.Enqueue(TypePassword(strPass))
+            Ui.Answers.Enqueue(MainScreen.TypePassword(strPass))
             Dim frm As New frmH0501MH_設定
             frm.Show()
             Ui.Pump(300)
@@ -58,7 +48,7 @@ Namespace Settings
             Dim bytShipped = File.ReadAllBytes(strFile)
             Dim strExpect = {"0,1,0,0", "1,0,0,1002", "1,1,1,"}
             Try
-                Ui.Answers.Enqueue(TypePassword("9999"))
+                Ui.Answers.Enqueue(MainScreen.TypePassword("9999"))
                 Ui.Answers.Enqueue(Function(f)
                                        Dim frm = TryCast(f, frmH0501MH_設定)
                                        If frm Is Nothing Then Return False

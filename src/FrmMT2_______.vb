@@ -151,10 +151,11 @@ Public Class frmH0501MH_設定
             Call subSetComboBox(mcboInit(i), gudt項目Data(i).intInit)
 
             Dim Setting As Integer = 0
-            Setting = fncCheck_CInt(gudt項目Data(i).strNewSet.Trim)
             Select Case i
                 ' Fields 1, 2 and 9 are 0/1 flags, so any nonzero stored value is shown as "1".
+                ' Only they are read as a number; the other fields keep their text.
                 Case 1, 2, 9
+                    Setting = fncCheck_CInt(gudt項目Data(i).strNewSet.Trim)
                     If Setting = 0 Then
                         mtxtValue(i).Text = "0"
                     Else

@@ -78,6 +78,37 @@ Namespace Settings
             End Try
         End Sub
 
+        <Fact>
+        Public Sub TextDefaultForRemarks_LoadsIntoTheDialog_AndF12WritesItBackUnchanged()
+            Dim main = MainScreen.NewSlip()
+            Dim strFile = Path.Combine(gstrAPL_PATH, "INI", "H0501MH_売上入力.xml")
+            Dim bytShipped = File.ReadAllBytes(strFile)
+            Try
+                File.WriteAllText(strFile, File.ReadAllText(strFile).Replace("0007,0001,00000,        ,", "0007,0001,00000,     abc,"))
+                Ui.Call(main, "subXml_画面定義_Read")
+                Dim strShown As String = Nothing
+                Ui.Answers.Enqueue(MainScreen.TypePassword("9999"))
+                Ui.Answers.Enqueue(Function(f)
+                                       Dim frm = TryCast(f, frmH0501MH_設定)
+                                       If frm Is Nothing Then Return False
+                                       strShown = frm.txtValue7.Text
+                                       Press(frm, Keys.F12)
+                                       Return True
+                                   End Function)
+                Ui.Press(main, Keys.F17)
+                ' Both answers were taken: the password was asked, then the dialog shown.
+                Assert.Empty(Ui.Answers)
+                Assert.Equal("abc", strShown)
+                Assert.Equal("abc", gudt項目Data(7).strNewSet)
+                Assert.Contains("0007,0001,00000,     abc,", File.ReadAllText(strFile))
+            Finally
+                Ui.Answers.Clear()
+                File.WriteAllBytes(strFile, bytShipped)
+                Ui.Call(main, "subXml_画面定義_Read")
+                Ui.Press(main, Keys.F3)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace

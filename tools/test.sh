@@ -4,6 +4,8 @@
 set -uo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
+# The screens' Windows fonts are mapped to the IPA fonts (tools/fonts.conf).
+export FONTCONFIG_FILE="$PWD/tools/fonts.conf"
 dotnet build H0501MH.sln -nologo -v q || exit 1
 bash db/start.sh --reset || exit 1
 bash tools/printer.sh || exit 1

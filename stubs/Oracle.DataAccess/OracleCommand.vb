@@ -24,10 +24,6 @@ Namespace Client
             mlst.Add(prm)
             Return prm
         End Function
-
-        Public Sub Clear()
-            mlst.Clear()
-        End Sub
     End Class
 
     Public Class OracleCommand
@@ -39,10 +35,6 @@ Namespace Client
         Public ReadOnly Property Parameters As New OracleParameterCollection
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal strSQL As String)
-            CommandText = strSQL
         End Sub
 
         Public Sub New(ByVal strSQL As String, ByVal cnn As OracleConnection)
@@ -105,29 +97,11 @@ Namespace Client
             End Get
         End Property
 
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return mrdr.HasRows
-            End Get
-        End Property
-
         Public ReadOnly Property FieldCount As Integer
             Get
                 Return mrdr.FieldCount
             End Get
         End Property
-
-        Public Function IsDBNull(ByVal intIndex As Integer) As Boolean
-            Return mrdr.IsDBNull(intIndex)
-        End Function
-
-        Public Function GetOrdinal(ByVal strName As String) As Integer
-            Return mrdr.GetOrdinal(strName)
-        End Function
-
-        Public Sub Close()
-            mrdr.Close()
-        End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             mrdr.Dispose()

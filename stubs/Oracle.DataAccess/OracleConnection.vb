@@ -40,7 +40,7 @@ Namespace Client
         End Sub
 
         Public Function BeginTransaction() As OracleTransaction
-            Return OraSql.Run(Function() New OracleTransaction(Me, mcnn.BeginTransaction()))
+            Return OraSql.Run(Function() New OracleTransaction(mcnn.BeginTransaction()))
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -52,11 +52,9 @@ Namespace Client
     Public Class OracleTransaction
         Implements IDisposable
 
-        Public ReadOnly Property Connection As OracleConnection
         Friend mtrn As MySqlTransaction
 
-        Friend Sub New(ByVal cnn As OracleConnection, ByVal trn As MySqlTransaction)
-            Connection = cnn
+        Friend Sub New(ByVal trn As MySqlTransaction)
             mtrn = trn
         End Sub
 
@@ -76,11 +74,8 @@ Namespace Client
     Public Class OracleException
         Inherits Exception
 
-        Public ReadOnly Property Number As Integer
-
         Friend Sub New(ByVal ex As MySqlException)
             MyBase.New(ex.Message, ex)
-            Number = ex.Number
         End Sub
     End Class
 

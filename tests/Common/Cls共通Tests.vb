@@ -16,17 +16,18 @@ Public Class Cls共通Tests
     End Sub
 
     <Theory>
-    <InlineData(0, 1234, 1332, 1235)>
-    <InlineData(1, 1234, 1333, 1234)>
-    <InlineData(2, 1234, 1333, 1234)>
-    Public Sub TaxInAndOutFollowTheRoundingType(type As Integer, taxOut As Decimal, expectedIn As Decimal, expectedOutOf1333 As Decimal)
-        ' 8%: 1234 * 0.08 = 98.72 ; 1333 * 8 / 108 = 98.74
+    <InlineData(0, 1234, 1332, 1333, 1235)>
+    <InlineData(1, 1234, 1333, 1333, 1234)>
+    <InlineData(2, 1231, 1330, 1300, 1203)>
+    Public Sub TaxInAndOutFollowTheRoundingType(type As Integer, taxOut As Decimal, expectedIn As Decimal, taxIn As Decimal, expectedOut As Decimal)
+        ' 8%: 1234 * 0.08 = 98.72 ; 1333 * 8 / 108 = 98.74 ; type 2 rounds up 1231 * 0.08 = 98.48
+        ' and 1300 * 8 / 108 = 96.30, where rounding off would give 98 and 96.
         Dim obj As New mclsTAX With {.mintTAX = 8, .mintInType = type, .mintInKeta = 0, .mintInHandanKeta = 1, .mdecTAXOutData = taxOut}
         obj.subTAXIN()
         Assert.Equal(expectedIn, obj.mdecTAXInData)
-        obj.mdecTAXInData = 1333
+        obj.mdecTAXInData = taxIn
         obj.subTAXOut()
-        Assert.Equal(expectedOutOf1333, obj.mdecTAXOutData)
+        Assert.Equal(expectedOut, obj.mdecTAXOutData)
     End Sub
 
     <Fact>

@@ -245,8 +245,8 @@ Public Class JobTests
         Assert.Equal(1L, glngIni担当者)
     End Sub
 
-    ' The rows a history dialog lists, read when it opens; then Escape closes it.
-    Private Function ReadHistory(Of T As Form)(rows As List(Of Integer)) As Func(Of Form, Boolean)
+    ' The slip numbers (DENP) that a history dialog lists, read when it opens; then Escape closes it.
+    Private Function ReadHistory(Of T As Form)(denps As List(Of Integer)) As Func(Of Form, Boolean)
         Return Function(d)
                    If Not TypeOf d Is T Then Return False
                    Dim grids As New List(Of Control)({d})
@@ -254,7 +254,8 @@ Public Class JobTests
                        If i >= grids.Count Then Exit For
                        grids.AddRange(grids(i).Controls.Cast(Of Control))
                    Next
-                   rows.AddRange(grids.OfType(Of DataGridView).Select(Function(g) g.Rows.Count))
+                   Dim dgv = grids.OfType(Of DataGridView).First(Function(g) g.Columns.Contains("DENP"))
+                   denps.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DENP").Value)))
                    Ui.SendKey(d, d, Keys.Escape)
                    Return Not d.Visible
                End Function
@@ -262,25 +263,25 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job12_ShiftF7ShowsTheSalesOfTheLastProductCode()
-        RegisteredSlip()
+        Dim denp = RegisteredSlip()
         Dim f = MainScreen.NewSlipWithNumber()
         MainScreen.AddLine(f, "4900000000016", "1")
-        Dim rows As New List(Of Integer)
-        Ui.Answers.Enqueue(ReadHistory(Of Frm商品売上履歴.mFrm商品売上履歴)(rows))
+        Dim denps As New List(Of Integer)
+        Ui.Answers.Enqueue(ReadHistory(Of Frm商品売上履歴.mFrm商品売上履歴)(denps))
         Ui.Press(f, Keys.F19)
         Assert.Equal(4900000000016L, glngMrsJAN)
-        Assert.True(rows.Count > 0 AndAlso rows(0) >= 1)
+        Assert.Contains(denp, denps)
     End Sub
 
     <Fact>
     Public Sub Job13_ShiftF8ShowsTheSlipsOfTheCustomer()
-        RegisteredSlip()
+        Dim denp = RegisteredSlip()
         Dim f = MainScreen.NewSlip()
         MainScreen.Type(f.txt顧客, "1001")
-        Dim rows As New List(Of Integer)
-        Ui.Answers.Enqueue(ReadHistory(Of Frm顧客売上履歴.mFrm顧客売上履歴)(rows))
+        Dim denps As New List(Of Integer)
+        Ui.Answers.Enqueue(ReadHistory(Of Frm顧客売上履歴.mFrm顧客売上履歴)(denps))
         Ui.Press(f, Keys.F20)
-        Assert.True(rows.Count > 0 AndAlso rows(0) >= 1)
+        Assert.Contains(denp, denps)
     End Sub
 
     <Fact>

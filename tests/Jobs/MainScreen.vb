@@ -47,7 +47,6 @@ Public Module MainScreen
     ''' <summary>Types a value into the grid's current cell and presses Enter, as the keyboard does.</summary>
     Public Sub TypeCell(f As frmH0501MH, value As String)
         If f.mrsMeisai.EditingControl Is Nothing Then Throw New InvalidOperationException("no cell in edit; active: " & If(f.ActiveControl Is Nothing, "-", f.ActiveControl.Name) & " current: " & If(f.mrsMeisai.CurrentCell Is Nothing, "-", f.mrsMeisai.CurrentCell.Name) & " focused: " & f.mrsMeisai.Focused)
-        If f.mrsMeisai.EditingControl Is Nothing Then Throw New InvalidOperationException("no cell in edit; active: " & If(f.ActiveControl Is Nothing, "-", f.ActiveControl.Name) & " current: " & If(f.mrsMeisai.CurrentCell Is Nothing, "-", f.mrsMeisai.CurrentCell.Name) & " focused: " & f.mrsMeisai.Focused)
         Dim ctl = f.mrsMeisai.EditingControl
         If value IsNot Nothing Then ctl.Text = value
         Ui.SendKey(ctl, ctl, Keys.Enter)

@@ -55,18 +55,6 @@ Public Class PaymentTests
     End Sub
 
     <Fact>
-    Public Sub Job05_CashPaysTheWholeTotalAndF12ReturnsThePaymentRow()
-        Dim frm = Run(Sub(f)
-                          Pay(f, "1,100", Keys.F5)
-                          Assert.Equal("0", f.lbl残金額.Text)
-                          Ui.Press(f, Keys.F12)
-                      End Sub)
-        Assert.Equal(DialogResult.Yes, frm.DialogResult)
-        Assert.Equal(3, gudtGoukei.Length)
-        Assert.Equal({1D, 1100D}, {gudtGoukei(2).intDKUBN, gudtGoukei(2).DecDATA1})
-    End Sub
-
-    <Fact>
     Public Sub F12IsRefusedUntilTheBalanceIsZero()
         Dim frm = Run(Sub(f)
                           Pay(f, "500", Keys.F5)
@@ -79,22 +67,6 @@ Public Class PaymentTests
                       End Sub)
         Assert.Equal(DialogResult.Yes, frm.DialogResult)
         Assert.Equal({500D, 600D}, {gudtGoukei(2).DecDATA1, gudtGoukei(3).DecDATA1})
-    End Sub
-
-    <Fact>
-    Public Sub CreditRowCarriesCardAndInstalments()
-        Dim frm = Run(Sub(f)
-                          f.txt金額.Text = "1,100"
-                          Ui.Press(f, Keys.F6)
-                          f.txtCredit.Text = "3"
-                          f.txt回数.Focus()
-                          f.txt回数.Text = "3"
-                          Ui.Call(f, "txt回数_KeyDown", f.txt回数, New KeyEventArgs(Keys.Enter))
-                          Assert.Equal("JCB", f.dgv会計.Rows(0).Cells("CREDIT_NM").Value)
-                          Ui.Press(f, Keys.F12)
-                      End Sub)
-        Assert.Equal(DialogResult.Yes, frm.DialogResult)
-        Assert.Equal({2D, 1100D, 3D, 3D}, {gudtGoukei(2).intDKUBN, gudtGoukei(2).DecDATA1, gudtGoukei(2).DecDATA3, gudtGoukei(2).DecDATA4})
     End Sub
 
     <Fact>

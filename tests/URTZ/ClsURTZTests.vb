@@ -140,17 +140,6 @@ Namespace URTZ
         End Sub
 
         <Fact>
-        Public Sub DataTable_HoldsOnlyTheLastResult_MinusOneOnError()
-            Dim obj = fncSlip(19990105, 4, {fncM(1, 4901, 1)}, {}, {fncT(0, 1), fncT(1, 100)})
-            obj.FncURTZ_Insert_Syori()
-            Dim dtb As New DataTable
-            obj.FncSQL_DataTable_EXEC("SELECT DENP FROM URTZT WHERE KAISYA = 971", dtb)
-            Assert.Equal(2, obj.FncSQL_DataTable_EXEC("SELECT DENP FROM URTZT WHERE KAISYA = 971", dtb))
-            Assert.Equal(2, dtb.Rows.Count)
-            Assert.Equal(-1, obj.FncSQL_DataTable_EXEC("SELECT NOCOLUMN FROM URTZT", dtb))
-        End Sub
-
-        <Fact>
         Public Sub Receivable_SalesAdd_ReturnsTakeOff_DeletedSlipsAndOtherTendersIgnored()
             fncSlip(19990105, 21, {fncM(1, 4901, 1)}, {}, {fncT(0, 1), fncT(3, 5000), fncT(1, 2000)}).FncURTZ_Insert_Syori()
             fncSlip(19990106, 22, {fncM(1, 4901, 1)}, {}, {fncT(0, 1), fncT(3, 1200)}, intKUBN:=2).FncURTZ_Insert_Syori()

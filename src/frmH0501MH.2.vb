@@ -506,6 +506,7 @@ Partial Class frmH0501MH
                     sub画面初期化(True)
                     subSetFocus_KeyControl()
                 End If
+                frm設定.Dispose()
                 frm設定 = Nothing
                 CntFP.cntsubFP_Disp(1)
 

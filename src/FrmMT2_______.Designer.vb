@@ -563,7 +563,7 @@ Partial Class frmH0501MH_設定
         Me.txtValue3.NnsExitCheck = True
         Me.txtValue3.NnsFormat = "0"
         Me.txtValue3.NnsMaxByte = CType(32767, Short)
-        Me.txtValue3.NnsMaxValue = New Decimal(New Integer() {5, 0, 0, 0})
+        Me.txtValue3.NnsMaxValue = New Decimal(New Integer() {99999, 0, 0, 0})
         Me.txtValue3.NnsMinValue = New Decimal(New Integer() {0, 0, 0, 0})
         Me.txtValue3.NnsMode = NnsTextBox.NnsTextBox.USE_MODE.数字
         Me.txtValue3.NnsMsg = "入力の値が正しくありません"

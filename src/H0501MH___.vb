@@ -378,6 +378,7 @@ Public Class frmH0501MH_会計
         txt金額.SelectAll()
     End Sub
     Private Sub txt小計値引_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt小計値引.Validated
+        If txt小計値引.Text = "" Then txt小計値引.Text = "0"                     'Nullならゼロ
         Dim dec小計値引 As Decimal = Replace(Me.txt小計値引.Text, ",", "")
         Dim dec伝票合計 As Decimal = Replace(Me.lbl売価合計.Text, ",", "")
         Dim strMSg As String = ""
@@ -727,7 +728,7 @@ Public Class frmH0501MH_会計
 
     Private Sub cboTender_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTender.DropDown
 
-        ' The list is widened over the name label while it is open, and the close handlers shrink
+        ' The list is widened over the name label while it is open, and the close handler shrinks
         ' it again.
         cboTender.Width += lblTenderNM.Width
 
@@ -745,7 +746,6 @@ Public Class frmH0501MH_会計
         ' same order as that table.
         txtTender.Text = gdtbTENDER.Rows(cboTender.SelectedIndex).Item("CD").ToString
         lblTenderNM.Text = gdtbTENDER.Rows(cboTender.SelectedIndex).Item("NM").ToString
-        cboTender.Width -= lblTenderNM.Width
         AddTender()
 
     End Sub
@@ -772,7 +772,6 @@ Public Class frmH0501MH_会計
 
     Private Sub cboCredit_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCredit.SelectionChangeCommitted
         Call subDisp_CreditNM()
-        cboCredit.Width -= lblCreditNM.Width
         txt回数.Focus()
     End Sub
 
@@ -802,7 +801,6 @@ Public Class frmH0501MH_会計
     Private Sub cbo回数_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo回数.SelectionChangeCommitted
         txt回数.Text = (gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("CD").ToString)
         lbl回数NM.Text = (gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("NM").ToString)
-        cbo回数.Width -= lbl回数NM.Width
         txt回数.Focus()
 
     End Sub
@@ -825,6 +823,11 @@ Public Class frmH0501MH_会計
             strMSG = "残金額より大きな金額です。"
             MessageBox.Show(strMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
+            Exit Sub
+        End If
+        If 0 = dec金額 Then
+            MessageBox.Show("金額の入力がありません。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            txt金額.Focus()
             Exit Sub
         End If
 

@@ -884,6 +884,8 @@ Partial Public Class Template_F0501YA
         Me.NEBIKI.Increment = New Decimal(New Integer() {0, 0, 0, 0})
         Me.NEBIKI.InterceptArrowKeys = False
         Me.NEBIKI.Location = New System.Drawing.Point(703, 20)
+        Me.NEBIKI.Maximum = New Decimal(New Integer() {99999999, 0, 0, 0})
+        Me.NEBIKI.Minimum = New Decimal(New Integer() {99999999, 0, 0, -2147483648})
         Me.NEBIKI.Name = "NEBIKI"
         Me.NEBIKI.Selectable = False
         Me.NEBIKI.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.ShowForCurrentCell
@@ -912,6 +914,8 @@ Partial Public Class Template_F0501YA
         Me.URKEI.Increment = New Decimal(New Integer() {0, 0, 0, 0})
         Me.URKEI.InterceptArrowKeys = False
         Me.URKEI.Location = New System.Drawing.Point(815, 20)
+        Me.URKEI.Maximum = New Decimal(New Integer() {99999999, 0, 0, 0})
+        Me.URKEI.Minimum = New Decimal(New Integer() {99999999, 0, 0, -2147483648})
         Me.URKEI.Name = "URKEI"
         Me.URKEI.Selectable = False
         Me.URKEI.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.ShowForCurrentCell

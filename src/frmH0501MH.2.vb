@@ -370,6 +370,7 @@ Partial Class frmH0501MH
                         subSetFocus_KeyControl()
                     End If
                 End If
+                frm会計.Dispose()
                 frm会計 = Nothing
 
             Case 6

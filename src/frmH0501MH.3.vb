@@ -409,6 +409,7 @@ Partial Public Class frmH0501MH
         End If
 
         intRtn = gobjURTZ.FncSQL_DataTable_EXEC(strSQL, gdtbPrint)
+        Me.Cursor = Cursors.Default
 
         ' 0 means no slips matched; a negative value means the query failed. Both return False
         ' without opening the viewer.
@@ -424,8 +425,6 @@ Partial Public Class frmH0501MH
 
         CntFP.mcntFPintPbar(1) = 30          '詳細ステータス
         CntFP.cntsubFP_Disp(6)
-
-        Me.Cursor = Cursors.Default
 
         ' The units digit of the print mode chooses the reports. 0 gives the delivery note only, 1
         ' gives both, and 2 to 9 give the receipt only. For example, mode 11 prints both
@@ -522,6 +521,7 @@ Partial Public Class frmH0501MH
         strSQL = strSQL & " FROM URTZM A, SYOHN B, TENPO C, KMF D, TANTO E, URTZT G"
         strSQL = strSQL & " WHERE "
         strSQL = strSQL & "      A.S_DATE  = G.S_DATE "
+        strSQL = strSQL & "  AND A.KAISYA = G.KAISYA "
         strSQL = strSQL & "  AND A.TENPO  = G.TENPO "
         strSQL = strSQL & "  AND A.REGNO  = G.REGNO"
         strSQL = strSQL & "  AND A.KUBN  = G.KUBN "

@@ -107,7 +107,7 @@ Partial Public Class frmH0501MH
 
         ElseIf intCount < 0 Then
             ' DB例外エラー！
-
+            Return False
         End If
 
         CntFP.mcntFPintPbar(1) = 30
@@ -150,7 +150,7 @@ Partial Public Class frmH0501MH
         CntFP.cntsubFP_Disp(5)          'Fファンクションメッセージを表示
         CntFP.Refresh()
 
-        ' Returns True on every path, including zero rows or a database error.
+        ' Returns True on every path, including zero rows, except a database error.
         Return True
     End Function
 
@@ -373,10 +373,9 @@ Partial Public Class frmH0501MH
         ' XMLファイルが存在すればデシアライズする
         strFilename = gstrAPL_PATH & C_FILE_MyXML
         objXMlSerial = New XmlSerializer(GetType(XmlData))
-        ' Opened before the Try, so this call is not covered by the Catch below.
-        mySR = New StreamReader(strFilename, System.Text.Encoding.Default)
 
         Try
+            mySR = New StreamReader(strFilename, System.Text.Encoding.Default)
             ' XmlデータをDeserialize
             mXml画面定義 = CType(objXMlSerial.Deserialize(mySR), XmlData)
             mySR.Close()
@@ -386,7 +385,7 @@ Partial Public Class frmH0501MH
             sub画面項目セット処理()      ' 画面項目利用設定
 
         Catch ex As Exception
-            mySR.Close()
+            If mySR IsNot Nothing Then mySR.Close()
 
             MessageBox.Show("運用設定情報の取得エラー" & vbCrLf & _
                             "プログラムを終了します", "確認", _

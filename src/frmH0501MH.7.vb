@@ -515,7 +515,7 @@ Partial Public Class frmH0501MH
             gobjKmf.mintKaisya = gintIni会社
             ' When the customer is not found, lngKYAKU is 0 but lngCCD still holds the code
             ' that was typed.
-            If gobjKmf.fncGetByCCD(CLng(txt顧客.Text)) = True Then
+            If gobjKmf.fncGetByCCD(modMyTool.fncCheck_CLng(txt顧客.Text)) = True Then
                 .mudtKey.lngKYAKU = gobjKmf.mudtKMF(0).mlngCD
             Else
                 .mudtKey.lngKYAKU = 0

@@ -39,6 +39,7 @@ Partial Public Class frmH0501MH
         End If
 
         For i = 1 To intRowCnt
+            Meisai = Nothing
             gobjSYOHN.sub商品_Clear_All()
             With gobjSYOHN.mudtSYOHN(0)
                 .mintKAISYA = gintIni会社
@@ -631,8 +632,9 @@ Partial Public Class frmH0501MH
                     decNEBK1 = 0
                     decNEBKS1 = 0
                     decTanpin1 = 0
-                    ' IDX starts at 0. It moves to the component with the largest tax-included
-                    ' amount, and that component absorbs the rounding remainder.
+                    ' IDX starts at 0 (no component). It moves to the first component and then to
+                    ' the one with the largest tax-included amount, which absorbs the rounding
+                    ' remainder.
                     IDX = Nothing
 
                     For idx5 As Integer = 1 To gobjURTZ.mudtMB.Length - 1
@@ -657,7 +659,7 @@ Partial Public Class frmH0501MH
                             gobjURTZ.mudtMB(idx5) = tudtM
 
                             '最高額位置検索
-                            If decTanpin1 < tudtM.decURKES Then
+                            If IDX = 0 OrElse decTanpin1 < tudtM.decURKES Then
                                 decTanpin1 = tudtM.decURKES
                                 IDX = idx5
                             End If

@@ -68,6 +68,7 @@ Partial Public Class frmH0501MH
                 ' repaints anything the dialog covered.
                 .ShowDialog()
                 Me.Refresh()
+                .Dispose()
             End With
 
         End If
@@ -106,6 +107,7 @@ Partial Public Class frmH0501MH
             .intMyTenpo = CInt(Me.txtTenpo.Text)
             .ShowDialog()
             Me.Refresh()
+            .Dispose()
         End With
 
     End Sub

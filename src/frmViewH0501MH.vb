@@ -60,13 +60,13 @@ Public Class frmViewH0501MH
                 .Items.Add(btn1)
                 .Items.Add(itms)
                 .Items.Add(btn3)
-                .Items.Add(itms)
+                .Items.Add(New ToolStripSeparator)
                 '@@@1310↓↓↓
                 .Items.Add(chkHost)
 
                 Me.Viewer2.Toolbar.ToolStrip.Items.Add(btn22)
                 Me.Viewer2.Toolbar.ToolStrip.Items.Add(btn21)
-                Me.Viewer2.Toolbar.ToolStrip.Items.Add(itms)
+                Me.Viewer2.Toolbar.ToolStrip.Items.Add(New ToolStripSeparator)
                 Me.Viewer2.Toolbar.ToolStrip.Items.Add(btn23)
 
             ElseIf gintPrintMode Mod 10 = 2 Then

@@ -259,7 +259,7 @@ Friend Module modMyTool
             frm.Ini週開始曜日 = gintIni週開始曜日
             ' Text that is not a valid yyyyMMdd after removing slashes falls back to
             ' gintSTART_Date.
-            If IsNumeric(Replace(conWk.Text, "/", "")) AndAlso IsDate(Format(CInt(Replace(conWk.Text, "/", "")), "0000/00/00")) Then
+            If IsNumeric(Replace(conWk.Text, "/", "")) AndAlso IsDate(Format(CLng(Replace(conWk.Text, "/", "")), "0000/00/00")) Then
                 frm.mclMCalender1.SelectionEnd = Format(Format(CInt(Replace(conWk.Text, "/", "")), "0000/00/00"), "")
             Else
 
@@ -440,6 +440,8 @@ Friend Module modMyTool
             End If
             i = i - 1
         Loop
+        ' Not even the first character fits.
+        If i < 1 Then ret = ""
 
         Return ret
 

@@ -151,6 +151,11 @@ Public Class JobTests
     Public Sub Job08_F9ShowsTheMarkedSlipsAndPrintsThemToPdf()
         Dim pdfDir = Ui.RunPrinter()
         Dim denp = MarkedSlip()
+        ' Another company's line under the same slip keys is not printed with it.
+        Ui.Scalar("CREATE TEMPORARY TABLE URTZM_OTHER AS SELECT * FROM URTZM WHERE DENP = :P0", denp)
+        Ui.Scalar("UPDATE URTZM_OTHER SET KAISYA = KAISYA + 1")
+        Ui.Scalar("INSERT INTO URTZM SELECT * FROM URTZM_OTHER")
+        Ui.Scalar("DROP TEMPORARY TABLE URTZM_OTHER")
         Dim f = MainScreen.NewSlip()
         Dim pages As Integer = 0
         ' The viewer: F9 there (posted, so that the print dialog it opens is answered in turn).
@@ -169,6 +174,7 @@ Public Class JobTests
         Dim since = Date.Now
         Ui.Press(f, Keys.F9)
         Assert.True(pages >= 1)
+        Assert.Equal(1, gdtbPrint.Select("DENP = " & denp).Length)
         Assert.Equal(0D, Ui.Num("SELECT DATA13 FROM URTZT WHERE DENP = :P0 AND DKUBN = 0", denp))
         Dim text = PrintedPdf(pdfDir, since, denp)
         Assert.NotNull(text)

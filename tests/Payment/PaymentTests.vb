@@ -90,6 +90,7 @@ Public Class PaymentTests
     <Theory>
     <InlineData("txt小計割引", "10", "990", "110", 2)>
     <InlineData("txt小計値引", "100", "1,000", "100", 1)>
+    <InlineData("txt小計値引", "", "1,100", "0", 1)>
     Public Sub DiscountByRateOrAmountChangesTheTotal(strBox As String, strValue As String, strTotal As String, strDiscount As String, int区分 As Integer)
         Dim frm = Run(Sub(f)
                           Dim box = DirectCast(Ui.GetField(f, "_" & strBox), Control)
@@ -105,6 +106,20 @@ Public Class PaymentTests
         Assert.Equal(CDec(strTotal), frm.mdec伝票合計)
         Assert.Equal(CDec(strDiscount), frm.mdec小計値引)
         Assert.Equal(int区分, gint小計値引区分)
+    End Sub
+
+    <Fact>
+    Public Sub TenderPickedFromTheListAddsTheRowAndTheListKeepsItsWidth()
+        Run(Sub(f)
+                Dim intWidth = f.cboTender.Width
+                f.txt金額.Text = "500"
+                Ui.Call(f, "cboTender_DropDown", f.cboTender, EventArgs.Empty)
+                f.cboTender.SelectedIndex = 0
+                Ui.Call(f, "cboTender_SelectionChangeCommitted", f.cboTender, EventArgs.Empty)
+                Ui.Call(f, "cboTender_DropDownClosed", f.cboTender, EventArgs.Empty)
+                Assert.Equal(intWidth, f.cboTender.Width)
+                Assert.Equal("600", f.lbl残金額.Text)
+            End Sub)
     End Sub
 
     <Fact>

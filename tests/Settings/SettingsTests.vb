@@ -42,6 +42,20 @@ Namespace Settings
         End Sub
 
         <Fact>
+        Public Sub StoreDefaultAboveFive_IsAcceptedWhenTheBoxIsLeft()
+            MainScreen.Screen()
+            Ui.Log.Clear()
+            Dim frm = Open("9999")
+            Try
+                MainScreen.Type(frm.txtValue3, "12")
+                Assert.Equal("12", frm.txtValue3.Text)
+                Assert.DoesNotContain("確認|入力の値が正しくありません", Ui.Log)
+            Finally
+                frm.Dispose()
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub Job10_ShiftF5StoresTheFields_SavesTheScreenDefinition_AndTheScreenFollows()
             Dim main = MainScreen.NewSlip()
             Dim strFile = Path.Combine(gstrAPL_PATH, "INI", "H0501MH_売上入力.xml")

@@ -11,7 +11,7 @@ Public Class frmH0501MH_会計
     ''' <summary>
     ''' This array has elements 0 to 24, so it is indexed directly by F-key number.
     ''' </summary>
-    Private mblnFkeyUse(24) As Boolean
+    Private mblnFkeyUse(C_MAX_Fkey) As Boolean
 
     Dim mblnChk_Cancel As Boolean
     Dim mblnDoubleAction As Boolean
@@ -50,7 +50,7 @@ Public Class frmH0501MH_会計
         Call subMF_Index_Get_Credit(cboCredit)
         Call subMF_Index_Get_支払回数(cbo回数)
 
-        ' These tables back the codes for tenders 3, 4 and 5 in fncChangeCreditSorce and in the
+        ' These tables back the codes for tenders 3, 4 and 5 in fncChangeCreditSource and in the
         ' grid load.
         Call subMF_Index_Get_その他名(gdtb売掛, 33, Nothing)
         Call subMF_Index_Get_その他名(gdtb信販券, 34, Nothing)
@@ -58,7 +58,7 @@ Public Class frmH0501MH_会計
     End Sub
 
 #Region " フォーム・イベント "
-    Private Sub frmH0501YA_会計_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmH0501MH_会計_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '   画面初期表示
         Call subInit_HeadPanel()
@@ -67,10 +67,10 @@ Public Class frmH0501MH_会計
         mblnDoubleAction = False
 
     End Sub
-    Private Sub frmH0501YA_会計_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmH0501MH_会計_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         Dim strMsg As String
-        cntFP.cntsubFP_Disp(F終了)
+        cntFP.cntsubFP_Disp(1)
         Call sub処理区分画面設定(genmMode)
 
         If genmMode <> 処理Mode.新規 Then                                   '新規以外
@@ -93,11 +93,11 @@ Public Class frmH0501MH_会計
 
         Dim ii As Integer
         ' Index 0 is not copied. Only F1 to F24 are copied.
-        For ii = F終了 To 24
+        For ii = 1 To C_MAX_Fkey
             cntFP.mcntFPintF_FUNC(ii) = mblnFkeyUse(ii)
         Next
 
-        cntFP.cntsubFP_Disp(F終了)
+        cntFP.cntsubFP_Disp(1)
 
     End Sub
 #End Region
@@ -107,7 +107,7 @@ Public Class frmH0501MH_会計
 
 
         Dim dec売価計, dec消費税, dec伝票合計, dec小計値引 As Decimal
-        Dim dec伝票合計2 As Decimal
+        Dim dec売価合計 As Decimal
 
         dec売価計 = mdec売価計
         dec消費税 = mdec消費税
@@ -119,15 +119,15 @@ Public Class frmH0501MH_会計
             .txt小計割引.Text = "0"
             .txt小計値引.Text = Format(dec小計値引, "#,###,##0")
             ' The rate is based on 売価 plus tax, while lbl伝票合計 shows mdec伝票合計.
-            dec伝票合計2 = dec売価計 + dec消費税
-            .lbl売価合計.Text = Format(dec伝票合計2, "#,###,##0")
-            If dec伝票合計2 = 0 Then
+            dec売価合計 = dec売価計 + dec消費税
+            .lbl売価合計.Text = Format(dec売価合計, "#,###,##0")
+            If dec売価合計 = 0 Then
                 .txt小計割引.Text = "100"
             Else
                 ' Adding 0.9 before Int rounds up unless the fraction is under 0.1: a discount of
                 ' 155 on 1,000 gives 15.5 + 0.9, which becomes 16, but 150 on 1,000 gives 15.9,
                 ' which becomes 15. A zero base is handled above, so this never divides by zero.
-                .txt小計割引.Text = Int(((dec小計値引 * 100) / dec伝票合計2) + 0.9).ToString
+                .txt小計割引.Text = Int(((dec小計値引 * 100) / dec売価合計) + 0.9).ToString
             End If
 
             .lbl伝票合計.Text = Format(dec伝票合計, "#,###,###,##0")
@@ -179,7 +179,7 @@ Public Class frmH0501MH_会計
 
 #Region " キー押下イベント「Form,Control」 "
 
-    Private Sub frmH0501YA_会計_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmH0501MH_会計_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
 
         Select Case e.KeyCode
@@ -257,7 +257,7 @@ Public Class frmH0501MH_会計
                 If txtTender.Text <> "2" Then
                     txtTender.Text = "2"
                     lblTenderNM.Text = fncGetNM_MyTable(gdtbTENDER, fncCheck_CInt(txtTender.Text))
-                    fncChangeCreditSorce(2)                                 'クレジット
+                    fncChangeCreditSource(2)                                 'クレジット
                 End If
                 txtCredit.Focus()
 
@@ -292,16 +292,16 @@ Public Class frmH0501MH_会計
         Dim strMSG1 As String = ""
         Dim strMSG2 As String = ""
         Dim rtn As DialogResult
-        Dim dec伝票合計 As Decimal
+        Dim dec残金額 As Decimal
 
         '残金のチェック
-        dec伝票合計 = Replace(lbl残金額.Text, ",", "")
+        dec残金額 = Replace(lbl残金額.Text, ",", "")
 
         ' The flag is set before the checks and stays set while any message box is open. The F12
         ' handler clears it after this returns, so a second F12 in the meantime returns at once.
         mblnDoubleAction = True
 
-        If dec伝票合計 <> 0 Then
+        If dec残金額 <> 0 Then
             strMSG1 = "残金額が ゼロ ではありません。  処理を中止します。"
             MessageBox.Show(strMSG1, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
@@ -455,7 +455,7 @@ Public Class frmH0501MH_会計
         Dim dec残金額 As Decimal = Replace(Me.lbl残金額.Text, ",", "")
         Dim dec金額 As Decimal
         Dim strMSG As String = ""
-        Dim intTender As String
+        Dim strTender As String
 
         '金額チェック
         If txt金額.Text = "" Then
@@ -481,10 +481,10 @@ Public Class frmH0501MH_会計
         End If
 
         If 0 < dec金額 Then
-            intTender = txtTender.Text
+            strTender = txtTender.Text
             ' A credit tender needs a card code and a count, so Enter here moves to the card code
             ' instead of adding. The row is added from Enter in txt回数.
-            If intTender = "2" Then
+            If strTender = "2" Then
                 txtCredit.Focus()
                 Exit Sub
             End If
@@ -504,7 +504,7 @@ Public Class frmH0501MH_会計
         Dim intTender As Integer = fncCheck_CInt(txtTender.Text)
 
         lblTenderNM.Text = fncGetNM_MyTable(gdtbTENDER, intTender)
-        fncChangeCreditSorce(intTender)
+        fncChangeCreditSource(intTender)
 
 
     End Sub
@@ -515,7 +515,7 @@ Public Class frmH0501MH_会計
     Private Sub txtCredit_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCredit.Validated
 
         If txtCredit.Text <> "" Then
-            fncChangeCreditSorce(fncCheck_CInt(txtTender.Text))
+            fncChangeCreditSource(fncCheck_CInt(txtTender.Text))
         End If
 
     End Sub
@@ -593,7 +593,7 @@ Public Class frmH0501MH_会計
     ''' <summary>
     ''' Returns the card name for tenders 2 to 5, and an empty string for cash or an unknown tender.
     ''' </summary>
-    Private Function fncChangeCreditSorce(ByVal intTender As Integer) As String
+    Private Function fncChangeCreditSource(ByVal intTender As Integer) As String
         Dim strReturn As String = ""
 
         Select Case intTender
@@ -642,7 +642,7 @@ Public Class frmH0501MH_会計
             Case 2
 
                 ' The row index assumes cboCredit is bound to the table that matches the current
-                ' tender, as fncChangeCreditSorce sets it.
+                ' tender, as fncChangeCreditSource sets it.
                 txtCredit.Text = gdtbCREDIT.Rows(intRow).Item("CD").ToString
                 lblCreditNM.Text = gdtbCREDIT.Rows(intRow).Item("NM").ToString
 
@@ -799,8 +799,8 @@ Public Class frmH0501MH_会計
 
 
     Private Sub cbo回数_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo回数.SelectionChangeCommitted
-        txt回数.Text = (gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("CD").ToString)
-        lbl回数NM.Text = (gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("NM").ToString)
+        txt回数.Text = gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("CD").ToString
+        lbl回数NM.Text = gdtbKAISUU.Rows(cbo回数.SelectedIndex).Item("NM").ToString
         txt回数.Focus()
 
     End Sub
@@ -1168,7 +1168,7 @@ Public Class frmH0501MH_会計
 
 
             '   画面上のファンクションキーが押された時に実行するファンクションキーを指定する
-            For i = F終了 To 24
+            For i = 1 To C_MAX_Fkey
                 blnFkeyUse(i) = .mcntFPintF_FUNC(i)
             Next
         End With
@@ -1177,7 +1177,7 @@ Public Class frmH0501MH_会計
 
 #End Region
 
-    Private Sub subSet_MrsPropaty()
+    Private Sub subSet_MrsProperty()
 
     End Sub
 

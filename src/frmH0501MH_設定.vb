@@ -2,17 +2,17 @@ Public Class frmH0501MH_設定
     ''' <summary>
     ''' Slot i of each array pairs with gudt項目Data(i), and index 0 is unused.
     ''' </summary>
-    Private Fkey(24) As Boolean
-    Private mrbn(10) As System.Windows.Forms.RadioButton
-    Private mcboUse(10) As System.Windows.Forms.ComboBox
-    Private mcboInit(10) As System.Windows.Forms.ComboBox
-    Private mtxtValue(10) As System.Windows.Forms.TextBox
+    Private Fkey(C_MAX_Fkey) As Boolean
+    Private mrbn(C_MAX_項目) As System.Windows.Forms.RadioButton
+    Private mcboUse(C_MAX_項目) As System.Windows.Forms.ComboBox
+    Private mcboInit(C_MAX_項目) As System.Windows.Forms.ComboBox
+    Private mtxtValue(C_MAX_項目) As System.Windows.Forms.TextBox
 
     Private Const F終了 As Integer = 1
     Private Const F中止 As Integer = 3
     Private Const F実行 As Integer = 12
 
-    Private Sub frmH0501YA_設定_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmH0501MH_設定_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         mrbn(1) = rbn1
         mrbn(2) = rbn2
@@ -68,7 +68,7 @@ Public Class frmH0501MH_設定
         ' Values are loaded before the password check, which runs in Shown.
         Call subLoad設定()
     End Sub
-    Private Sub frmH0501YA_設定_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmH0501MH_設定_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         CntHP.mcntHP_Init()
         CntFP.mcntFP_Init()
@@ -76,17 +76,17 @@ Public Class frmH0501MH_設定
         CntHP.mcntHP_NAME(0) = "売上伝票入力 メンテナンス"
         CntHP.mcntHP_Disp()
         CntFP.mcntFPintF_FUNC(0) = True
-        CntFP.mcntFPintF_FUNC(1) = True
+        CntFP.mcntFPintF_FUNC(F終了) = True
 
-        CntFP.mcntFPstrL_NAME(1) = "F1"
-        CntFP.mcntFPstrB_NAME(1) = "終了"
-        CntFP.mcntFPcolBColor(1) = Color.LightCoral
-        CntFP.mcntFPcolFColor(1) = Color.Black
-        CntFP.mcntFPintF_FUNC(3) = True
-        CntFP.mcntFPstrL_NAME(3) = "F3"
-        CntFP.mcntFPstrB_NAME(3) = "中止"
-        CntFP.mcntFPcolBColor(3) = Color.LightPink
-        CntFP.mcntFPcolFColor(3) = Color.Red
+        CntFP.mcntFPstrL_NAME(F終了) = "F1"
+        CntFP.mcntFPstrB_NAME(F終了) = "終了"
+        CntFP.mcntFPcolBColor(F終了) = Color.LightCoral
+        CntFP.mcntFPcolFColor(F終了) = Color.Black
+        CntFP.mcntFPintF_FUNC(F中止) = True
+        CntFP.mcntFPstrL_NAME(F中止) = "F3"
+        CntFP.mcntFPstrB_NAME(F中止) = "中止"
+        CntFP.mcntFPcolBColor(F中止) = Color.LightPink
+        CntFP.mcntFPcolFColor(F中止) = Color.Red
 
 
         CntFP.mcntFPintF_FUNC(F実行) = True
@@ -95,7 +95,7 @@ Public Class frmH0501MH_設定
         CntFP.mcntFPcolBColor(F実行) = Color.WhiteSmoke
         CntFP.mcntFPcolFColor(F実行) = Color.DarkGreen
 
-        For i As Integer = 1 To 24
+        For i As Integer = 1 To C_MAX_Fkey
             Fkey(i) = CntFP.mcntFPintF_FUNC(i)
         Next
         CntFP.cntsubFP_Disp(1)
@@ -104,7 +104,7 @@ Public Class frmH0501MH_設定
         Call sub処理開始()
     End Sub
 
-    Private Sub FrmMT1205_設定_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmH0501MH_設定_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '＜クラスを呼ばないための処理＞
         If e.KeyCode >= System.Windows.Forms.Keys.F1 And e.KeyCode <= System.Windows.Forms.Keys.F12 Then
             ' Keys.F1 is 112, so subtracting 111 maps F1..F12 to 1..12, the numbering used by F終了,
@@ -113,7 +113,7 @@ Public Class frmH0501MH_設定
         End If
     End Sub
 
-    Private Sub frmH0501YA_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub frmH0501MH_設定_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
     End Sub
 
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
@@ -146,17 +146,15 @@ Public Class frmH0501MH_設定
 
     Private Sub subLoad設定()
 
-        For i As Integer = 1 To 10
+        For i As Integer = 1 To C_MAX_項目
             Call subSetComboBox(mcboUse(i), gudt項目Data(i).intLevel)
             Call subSetComboBox(mcboInit(i), gudt項目Data(i).intInit)
 
-            Dim Setting As Integer = 0
             Select Case i
                 ' Fields 1, 2 and 9 are 0/1 flags, so any nonzero stored value is shown as "1".
                 ' Only they are read as a number; the other fields keep their text.
                 Case 1, 2, 9
-                    Setting = fncCheck_CInt(gudt項目Data(i).strNewSet.Trim)
-                    If Setting = 0 Then
+                    If fncCheck_CInt(gudt項目Data(i).strNewSet.Trim) = 0 Then
                         mtxtValue(i).Text = "0"
                     Else
                         mtxtValue(i).Text = "1"
@@ -189,18 +187,16 @@ Public Class frmH0501MH_設定
             Return False
         End If
 
-        With Me
-            For i As Integer = 1 To 10
-                ' SelectedIndex Xor 1 undoes subSetComboBox: index 0 ("する") saves 1 and index 1
-                ' ("しない") saves 0.
-                gudt項目Data(i).intLevel = mcboUse(i).SelectedIndex Xor 1
-                gudt項目Data(i).intInit = mcboInit(i).SelectedIndex Xor 1
-                ' Only the checked radio's field gets 1, so at most one field is saved as the
-                ' focus target.
-                gudt項目Data(i).intFocus = IIf(mrbn(i).Checked = True, 1, 0)
-                gudt項目Data(i).strNewSet = mtxtValue(i).Text
-            Next
-        End With
+        For i As Integer = 1 To C_MAX_項目
+            ' SelectedIndex Xor 1 undoes subSetComboBox: index 0 ("する") saves 1 and index 1
+            ' ("しない") saves 0.
+            gudt項目Data(i).intLevel = mcboUse(i).SelectedIndex Xor 1
+            gudt項目Data(i).intInit = mcboInit(i).SelectedIndex Xor 1
+            ' Only the checked radio's field gets 1, so at most one field is saved as the
+            ' focus target.
+            gudt項目Data(i).intFocus = IIf(mrbn(i).Checked = True, 1, 0)
+            gudt項目Data(i).strNewSet = mtxtValue(i).Text
+        Next
         Return True
     End Function
 End Class

@@ -79,7 +79,7 @@ Public Class frmViewH0501MH
 
     End Sub
 
-    Private Sub frmVieWMT0401_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmViewH0501MH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '印刷Viewer選択
         If gintPrintMode Mod 10 = 2 Then
@@ -90,7 +90,7 @@ Public Class frmViewH0501MH
             Viewer2.Visible = False
         End If
     End Sub
-    Private Sub frmVieW_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmViewH0501MH_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Call Me.Refresh()
     End Sub
 
@@ -101,7 +101,7 @@ Public Class frmViewH0501MH
     ' 備考：
     '
     '---------------------------------------------------------------------
-    Private Sub frmVieW_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmViewH0501MH_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F1 Then
 
@@ -138,7 +138,7 @@ Public Class frmViewH0501MH
         End If
 
         With pd
-            .Document = CType(vwr.Document.Printer, Printing.PrintDocument)
+            .Document = vwr.Document.Printer
             .AllowPrintToFile = False
             ' A page range is offered only for multi-page documents. For 3 pages the range is
             ' preset to 1 through 3.

@@ -162,7 +162,7 @@ Public Class JobTests
         Ui.Answers.Enqueue(Function(v)
                                If Not TypeOf v Is frmViewH0501MH Then Return False
                                pages = CType(v, frmViewH0501MH).Viewer1.Document.Pages.Count
-                               v.BeginInvoke(New Action(Sub() Ui.Call(v, "frmVieW_KeyDown", v, New KeyEventArgs(Keys.F9))))
+                               v.BeginInvoke(New Action(Sub() Ui.Call(v, "frmViewH0501MH_KeyDown", v, New KeyEventArgs(Keys.F9))))
                                Return True
                            End Function)
         ' The print dialog: OK.

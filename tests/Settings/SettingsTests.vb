@@ -20,7 +20,7 @@ Namespace Settings
         End Function
 
         Private Sub Press(frm As frmH0501MH_設定, key As Keys)
-            Ui.Call(frm, "FrmMT1205_設定_KeyDown", frm, New KeyEventArgs(key))
+            Ui.Call(frm, "frmH0501MH_設定_KeyDown", frm, New KeyEventArgs(key))
             Ui.Pump(100)
         End Sub
 

@@ -3,10 +3,6 @@ Imports GrapeCity.Win.MultiRow
 Partial Public Class frmH0501MH
     Inherits System.Windows.Forms.Form
 
-#Region "定数定義＆変数定義"
-
-#End Region
-
     ''' <summary>
     ''' 売上ロック日をチェックする
     ''' </summary>
@@ -28,13 +24,13 @@ Partial Public Class frmH0501MH
 
                 Dim stNext As String
                 Dim Ldat As DateTime
-                Dim W_gintLockDate As String
-                W_gintLockDate = gintLockDate
+                Dim strLockDate As String
+                strLockDate = gintLockDate
                 ' gintLockDate must have eight digits in year, month, day order, or Substring
                 ' throws. For 20240131 this gives "2024/01/31", and the message starts from the
                 ' next day, 2024/02/01.
-                W_gintLockDate = W_gintLockDate.Substring(0, 4) & "/" & W_gintLockDate.Substring(4, 2) & "/" & W_gintLockDate.Substring(6, 2)
-                Ldat = CDate(W_gintLockDate)
+                strLockDate = strLockDate.Substring(0, 4) & "/" & strLockDate.Substring(4, 2) & "/" & strLockDate.Substring(6, 2)
+                Ldat = CDate(strLockDate)
 
                 ' ロック日の翌日を取得
                 stNext = Ldat.AddDays(1)
@@ -111,27 +107,27 @@ Partial Public Class frmH0501MH
     Public Function fncCheck_HeddaKeyValue() As Boolean
         Dim str As String = ""
         Dim i1 As Integer
-        Dim lng2 As Long
+        Dim lngCD As Long
 
         ' Only the first empty key from 3 to 10 is reported. Index 7 has no message and is
         ' skipped.
-        For i1 = 3 To 10
-            If i1 = 7 Then Continue For
+        For i1 = KeyCtrl.店舗 To KeyCtrl.伝票番号
+            If i1 = KeyCtrl.備考 Then Continue For
             If mctrlKey(i1).Text = "" Then
                 Select Case i1
-                    Case 3
+                    Case KeyCtrl.店舗
                         str = "店舗番号の入力がありません"
-                    Case 4
+                    Case KeyCtrl.顧客
                         str = "得意先の入力がありません"
-                    Case 5
+                    Case KeyCtrl.客層
                         str = "客層の入力がありません"
-                    Case 6
+                    Case KeyCtrl.担当者
                         str = "担当者の入力がありません"
-                    Case 8
+                    Case KeyCtrl.レジ番号
                         str = "レジ番号の入力がありません"
-                    Case 9
+                    Case KeyCtrl.売上日付
                         str = "売上日付の入力がありません"
-                    Case 10
+                    Case KeyCtrl.伝票番号
                         str = "伝票番号の入力がありません"
                 End Select
                 Exit For
@@ -148,39 +144,39 @@ Partial Public Class frmH0501MH
         ' CInt relies on the loop above having already rejected an empty store box.
         If fncGetNM_MyTable(gdtbTENPO, CInt(txtTenpo.Text)) = "未登録" Then
             str = "店舗番号の登録がありません"
-            i1 = 3
+            i1 = KeyCtrl.店舗
         End If
 
         ' CLng throws on non-numeric text. A customer code of 0 is taken as no customer and skips
         ' the master lookup, and customer group and staff follow the same zero rule below.
-        lng2 = CLng(txt顧客.Text)
+        lngCD = CLng(txt顧客.Text)
         ' The company has to be set on gobjKmf before fncGetByCCD looks the customer up.
         gobjKmf.mintKaisya = gintIni会社
         If str = "" Then
-            If lng2 > 0 Then
-                If gobjKmf.fncGetByCCD(lng2) = False Then
+            If lngCD > 0 Then
+                If gobjKmf.fncGetByCCD(lngCD) = False Then
                     str = "得意先コードの登録がありません"
-                    i1 = 4
+                    i1 = KeyCtrl.顧客
                 End If
             End If
         End If
 
-        lng2 = CLng(txt客層.Text)
+        lngCD = CLng(txt客層.Text)
         If str = "" Then
-            If lng2 > 0 Then
-                If fncGetNM_MyTable(gdtbKYAKUSOU, lng2) = "未登録" Then
+            If lngCD > 0 Then
+                If fncGetNM_MyTable(gdtbKYAKUSOU, lngCD) = "未登録" Then
                     str = "客層コードの登録がありません"
-                    i1 = 5
+                    i1 = KeyCtrl.客層
                 End If
             End If
         End If
 
-        lng2 = fncCheck_CLng(txtTanto.Text)
+        lngCD = fncCheck_CLng(txtTanto.Text)
         If str = "" Then
-            If lng2 > 0 Then
+            If lngCD > 0 Then
                 If fncGetNM_MyTable(gdtbTANTO, CInt(txtTanto.Text)) = "未登録" Then
                     str = "担当者番号の登録がありません"
-                    i1 = 6
+                    i1 = KeyCtrl.担当者
                 End If
             End If
         End If
@@ -191,7 +187,7 @@ Partial Public Class frmH0501MH
             Return False
         Else
             '伝票番号は該当なしでも次へ移動する
-            If CInt(mctrlKey(10).Text.Trim) = 0 Then
+            If CInt(mctrlKey(KeyCtrl.伝票番号).Text.Trim) = 0 Then
                 Return False
             End If
 
@@ -209,25 +205,25 @@ Partial Public Class frmH0501MH
         Dim i1 As Integer
         Dim str As String = ""
 
-        For i1 = 3 To 10
-            If i1 = 7 Then Continue For
+        For i1 = KeyCtrl.店舗 To KeyCtrl.伝票番号
+            If i1 = KeyCtrl.備考 Then Continue For
             ' Here 0 counts as missing as well as an empty box. Customer, customer group and staff
             ' are optional for the search and are skipped.
             If fncCheck_CLng(mctrlKey(i1).Text) = 0 Then
                 Select Case i1
-                    Case 3
+                    Case KeyCtrl.店舗
                         str = "店舗番号の入力がありません"
-                    Case 4
+                    Case KeyCtrl.顧客
                         Continue For
-                    Case 5
+                    Case KeyCtrl.客層
                         Continue For
-                    Case 6
+                    Case KeyCtrl.担当者
                         Continue For
-                    Case 8
+                    Case KeyCtrl.レジ番号
                         str = "レジ番号の入力がありません"
-                    Case 9
+                    Case KeyCtrl.売上日付
                         str = "売上日付の入力がありません"
-                    Case 10
+                    Case KeyCtrl.伝票番号
                         str = "伝票番号の入力がありません"
                 End Select
                 Exit For
@@ -251,20 +247,20 @@ Partial Public Class frmH0501MH
     ''' </summary>
     Private Sub subInit_KeyControl(bln初期化 As Boolean)
         Dim i As Integer
-        For i = 1 To 10
+        For i = 1 To C_MAX_項目
             If 0 < gudt項目Data(i).intInit Or bln初期化 = True Then
                 ' Set while the boxes are filled so that validation handlers skip these
                 ' programmatic changes. It is cleared after the loop.
                 mblnChk_Cancel = True
                 Select Case i
-                    Case 1 : cboKUBUN.SelectedIndex = CInt(gudt項目Data(i).strNewSet)
-                    Case 2
+                    Case KeyCtrl.区分 : cboKUBUN.SelectedIndex = CInt(gudt項目Data(i).strNewSet)
+                    Case KeyCtrl.納品書印刷
                         ' A checkbox is ticked only when it is visible, whatever strNewSet says.
                         chkPrint.Checked = CBool(gudt項目Data(i).strNewSet) And chkPrint.Visible
                         chkReceipt.Checked = CBool(gudt項目Data(i).strNewSet) And chkReceipt.Visible
-                    Case 3
+                    Case KeyCtrl.店舗
                         '2015.01.20 gintIni処理店舗=99999は表示しない。
-                        If gintIni処理店舗 <> 99999 Then
+                        If gintIni処理店舗 <> C_本部店舗 Then
                             mctrlKey(i).Text = gintIni処理店舗.ToString
                             lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni処理店舗)
                         Else
@@ -272,11 +268,11 @@ Partial Public Class frmH0501MH
                             mctrlKey(i).Text = ""
                             lblTenpoNM.Text = ""
                         End If
-                    Case 4 : mctrlKey(i).Text = gudt項目Data(i).strNewSet : lbl顧客NM.Text = ""
-                    Case 5 : mctrlKey(i).Text = gudt項目Data(i).strNewSet : lbl客層NM.Text = ""
+                    Case KeyCtrl.顧客 : mctrlKey(i).Text = gudt項目Data(i).strNewSet : lbl顧客NM.Text = ""
+                    Case KeyCtrl.客層 : mctrlKey(i).Text = gudt項目Data(i).strNewSet : lbl客層NM.Text = ""
                     ' Staff is always cleared and ignores strNewSet.
-                    Case 6 : mctrlKey(i).Text = "" : lblTantoNM.Text = ""
-                    Case 9
+                    Case KeyCtrl.担当者 : mctrlKey(i).Text = "" : lblTantoNM.Text = ""
+                    Case KeyCtrl.売上日付
                         ' strNewSet only says whether to prefill the date. Any non-zero value
                         ' gives today's date, not the stored value.
                         If Trim(gudt項目Data(i).strNewSet) = "" OrElse CInt(gudt項目Data(i).strNewSet) = 0 Then
@@ -299,7 +295,7 @@ Partial Public Class frmH0501MH
 
         ' Suppresses the leave check of the control losing focus while focus moves.
         mblnChk_Cancel = True
-        For i = 1 To 10
+        For i = 1 To C_MAX_項目
             If 0 < gudt項目Data(i).intFocus Then
                 mctrlKey(i).Focus()
                 mblnChk_Cancel = False
@@ -442,11 +438,9 @@ Partial Public Class frmH0501MH
     Private Sub txt顧客_KeyDown(sender As Object, e As KeyEventArgs) Handles txt顧客.KeyDown
         Dim myRet As Long
         Dim myIndex As Integer
-        Dim myボタン検索 As Boolean
 
         If e.KeyCode = Keys.Home Then
             myIndex = 22
-            myボタン検索 = True
             myRet = fnc検索ByMasterGet(myIndex, lbl顧客NM)
             If -1 < myRet Then txt顧客.Text = myRet.ToString
         End If
@@ -455,11 +449,9 @@ Partial Public Class frmH0501MH
     Private Sub txt顧客_DoubleClick(sender As Object, e As EventArgs) Handles txt顧客.DoubleClick, lbl顧客CCD.Click
         Dim myRet As Long
         Dim myIndex As Integer
-        Dim myボタン検索 As Boolean
 
         If txt顧客.Enabled = True Then
             myIndex = 22
-            myボタン検索 = True
             myRet = fnc検索ByMasterGet(myIndex, lbl顧客NM)
             If -1 < myRet Then txt顧客.Text = myRet.ToString
         End If
@@ -630,19 +622,19 @@ Partial Public Class frmH0501MH
     End Sub
 
     ''' <summary>
-    ''' Focus moves on to the slip number only when subShowCalendar returns True, i.e. a date was
+    ''' Focus moves on to the slip number only when fncShowCalendar returns True, i.e. a date was
     ''' taken from the calendar.
     ''' </summary>
     Private Sub txtDDate_DoubleClick(sender As Object, e As EventArgs) Handles txtDDate.DoubleClick
         '**************2019/08/02(0892)請求書添付 ここから*****************
-        If subShowCalendar(sender, Me) = True Then
+        If fncShowCalendar(sender, Me) = True Then
             '**************2019/08/02(0892)請求書添付 ここまで*****************
             txtDenp.Focus()
         End If
     End Sub
     Private Sub lblDDate_Click(sender As Object, e As EventArgs) Handles lblDDate.Click
         '**************2019/08/02(0892)請求書添付 ここから*****************
-        If subShowCalendar(txtDDate, Me) = True Then
+        If fncShowCalendar(txtDDate, Me) = True Then
             '**************2019/08/02(0892)請求書添付 ここまで*****************
             txtDenp.Focus()
         End If
@@ -651,7 +643,7 @@ Partial Public Class frmH0501MH
     Private Sub txtDDate_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDDate.KeyDown
         If e.KeyCode = Keys.Home Then
             '**************2019/08/02(0892)請求書添付 ここから*****************
-            If subShowCalendar(sender, Me) = True Then
+            If fncShowCalendar(sender, Me) = True Then
                 '**************2019/08/02(0892)請求書添付 ここまで*****************
                 txtDenp.Focus()
             End If
@@ -664,26 +656,26 @@ Partial Public Class frmH0501MH
 
     Private Sub mrsMeisai_CellContentClick(sender As Object, e As CellEventArgs) Handles mrsMeisai.CellContentClick
         Dim strColName As String
-        Dim lngRow As Integer
+        Dim intRow As Integer
 
-        lngRow = e.RowIndex
+        intRow = e.RowIndex
         strColName = e.CellName
 
 
         'Specified cast is not valid. エラー回避用 2008.02.20
         If strColName = "chkDelete" Then
             '値を反転する
-            If CInt(mrsMeisai(lngRow, "chkDelete").Value) = 0 Then
-                mrsMeisai(lngRow, "chkDelete").Value = 1
+            If CInt(mrsMeisai(intRow, "chkDelete").Value) = 0 Then
+                mrsMeisai(intRow, "chkDelete").Value = 1
 
-                ' gudtMeisai is 1-based while grid rows are 0-based, hence lngRow + 1. The grid
+                ' gudtMeisai is 1-based while grid rows are 0-based, hence intRow + 1. The grid
                 ' cell and the array must always be flipped together.
-                gudtMeisai(lngRow + 1).intchkDelete = 1
+                gudtMeisai(intRow + 1).intchkDelete = 1
 
             Else
-                mrsMeisai(lngRow, "chkDelete").Value = 0
+                mrsMeisai(intRow, "chkDelete").Value = 0
 
-                gudtMeisai(lngRow + 1).intchkDelete = 0
+                gudtMeisai(intRow + 1).intchkDelete = 0
 
             End If
 

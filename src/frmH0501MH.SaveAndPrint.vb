@@ -20,43 +20,43 @@ Partial Public Class frmH0501MH
         ' the previous flags as they were.
         Select Case enmMode
             Case 処理Mode.新規
-                mblnFkeyUse(1) = False 'F1：参照
-                mblnFkeyUse(3) = True  'F3：印刷
-                mblnFkeyUse(5) = True  'F5：更新
-                mblnFkeyUse(6) = False 'F6：印刷
-                mblnFkeyUse(7) = False 'F7：挿入行
-                mblnFkeyUse(8) = False 'F8：削除行
-                mblnFkeyUse(9) = True  'F9：検索
-                mblnFkeyUse(11) = False 'F11：前票
-                mblnFkeyUse(12) = True 'F12：終了
-                mblnFkeyUse(13) = False
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(F終了) = False
+                mblnFkeyUse(F中止) = True
+                mblnFkeyUse(F会計) = True
+                mblnFkeyUse(F新規) = False
+                mblnFkeyUse(F変更) = False
+                mblnFkeyUse(F削除) = False
+                mblnFkeyUse(F印刷) = True
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F実行) = True
+                mblnFkeyUse(F担当) = False
+                mblnFkeyUse(F設定) = False
 
             Case 処理Mode.変更
-                mblnFkeyUse(1) = False 'F1：参照
-                mblnFkeyUse(3) = True  'F3：印刷
-                mblnFkeyUse(5) = True  'F5：更新
-                mblnFkeyUse(6) = False 'F6：印刷
-                mblnFkeyUse(7) = False 'F7：挿入行
-                mblnFkeyUse(8) = False 'F8：削除行
-                mblnFkeyUse(9) = True  'F9：検索
-                mblnFkeyUse(11) = False 'F11：前票
-                mblnFkeyUse(12) = True 'F12：終了
-                mblnFkeyUse(13) = False
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(F終了) = False
+                mblnFkeyUse(F中止) = True
+                mblnFkeyUse(F会計) = True
+                mblnFkeyUse(F新規) = False
+                mblnFkeyUse(F変更) = False
+                mblnFkeyUse(F削除) = False
+                mblnFkeyUse(F印刷) = True
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F実行) = True
+                mblnFkeyUse(F担当) = False
+                mblnFkeyUse(F設定) = False
 
             Case 処理Mode.削除
-                mblnFkeyUse(1) = False 'F1：参照
-                mblnFkeyUse(3) = True  'F3：印刷
-                mblnFkeyUse(5) = False 'F5：更新
-                mblnFkeyUse(6) = False 'F6：印刷
-                mblnFkeyUse(7) = False 'F7：挿入行
-                mblnFkeyUse(8) = False 'F8：削除行
-                mblnFkeyUse(9) = True  'F9：検索
-                mblnFkeyUse(11) = False 'F11：前票
-                mblnFkeyUse(12) = True 'F12：終了
-                mblnFkeyUse(13) = False
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(F終了) = False
+                mblnFkeyUse(F中止) = True
+                mblnFkeyUse(F会計) = False
+                mblnFkeyUse(F新規) = False
+                mblnFkeyUse(F変更) = False
+                mblnFkeyUse(F削除) = False
+                mblnFkeyUse(F印刷) = True
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F実行) = True
+                mblnFkeyUse(F担当) = False
+                mblnFkeyUse(F設定) = False
 
         End Select
 
@@ -68,7 +68,7 @@ Partial Public Class frmH0501MH
     Private Sub subTANTO_Get(ByVal blnCheck As Boolean)
         Dim lngTANTO_CD As Long         '担当者コードCHECL用
         Dim blnRtn As Boolean
-        Dim intErrNo As Integer = -14
+        Dim intMaster As Integer = -14
         Dim strMsg As String
 
         ' Set before any check and cleared only in subTANTO_OK, so every path that does not accept
@@ -104,7 +104,7 @@ Partial Public Class frmH0501MH
 
                             mblnERR_On = True
 
-                            Call fnc検索ByMasterGet(intErrNo, Nothing)
+                            Call fnc検索ByMasterGet(intMaster, Nothing)
                         End If
                     End If
                 End If
@@ -113,7 +113,7 @@ Partial Public Class frmH0501MH
 
                 mblnERR_On = True
 
-                Call fnc検索ByMasterGet(intErrNo, Nothing)
+                Call fnc検索ByMasterGet(intMaster, Nothing)
             End If
         End If
         CntHP.mcntHP_Disp()
@@ -211,7 +211,7 @@ Partial Public Class frmH0501MH
         Dim blnRtn As Boolean
         Dim i As Integer
         Dim strMsg As String = ""
-        Dim strErrMsg As String = ""
+        Dim strDoneMsg As String = ""
         Me.Cursor = Cursors.WaitCursor
 
         CntFP.mcntFPstrMsg = "データの更新中・・・"
@@ -286,26 +286,26 @@ Partial Public Class frmH0501MH
         Select Case enmMode
             Case 処理Mode.新規
                 blnRtn = gobjURTZ.FncURTZ_Insert_Syori()
-                strErrMsg = "伝票番号 :   " & txtDenp.Text & " を新規登録しました。"
+                strDoneMsg = "伝票番号 :   " & txtDenp.Text & " を新規登録しました。"
             Case 処理Mode.変更
                 blnRtn = gobjURTZ.FncURTZ_Update_Syori()
-                strErrMsg = "伝票番号 :   " & txtDenp.Text & " を変更登録しました。"
+                strDoneMsg = "伝票番号 :   " & txtDenp.Text & " を変更登録しました。"
             Case 処理Mode.削除
                 blnRtn = gobjURTZ.FncURTZ_Delete_Syori()
-                strErrMsg = "伝票番号 :   " & txtDenp.Text & " を削除しました。"
+                strDoneMsg = "伝票番号 :   " & txtDenp.Text & " を削除しました。"
         End Select
 
         ' The status message and the follow-up updates below run only after the slip write has
         ' succeeded.
         If blnRtn = True Then
-            CntFP.mcntFPstrMsg = strErrMsg
+            CntFP.mcntFPstrMsg = strDoneMsg
             CntFP.cntsubFP_Disp(5)
 
             If grpPrint.Visible = True Then
                 ' A print mode of 10 or more prints immediately after saving. The units digit,
                 ' read in fncPrint, chooses which reports are printed.
                 If 10 <= gintPrintMode Then
-                    Call QuickPrint(strErrMsg)
+                    Call QuickPrint(strDoneMsg)
                 End If
             End If
 
@@ -393,7 +393,7 @@ Partial Public Class frmH0501MH
     Private Function fncPrint(ByVal strSQL As String) As Boolean
         Dim intRtn As Integer = -1
         Dim strMsg As String = ""
-        Dim blnChk As DialogResult
+        Dim dlgResult As DialogResult
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -457,9 +457,9 @@ Partial Public Class frmH0501MH
         CntFP.cntsubFP_Disp(6)
 
         ' Only a Yes result from the viewer counts as printed; the caller gets False otherwise.
-        blnChk = frmViewH0501MH.ShowDialog
+        dlgResult = frmViewH0501MH.ShowDialog
 
-        If blnChk = DialogResult.Yes Then
+        If dlgResult = DialogResult.Yes Then
             Return True
         Else
             Return False

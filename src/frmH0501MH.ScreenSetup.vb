@@ -49,7 +49,7 @@ Partial Public Class frmH0501MH
             With gobjSName.mudtSNAME(0)
                 .mintKAISYA = gintIni会社
                 .mintMAIN = 92
-                .mlngSUB = drList("SKUBN2")
+                .mlngSUB = lngKey
             End With
             If 0 < lngKey AndAlso gobjSName.fncその他名_get Then
                 drList("SNAME2_NM") = gobjSName.mudtSNAME(0).mstrNM
@@ -61,7 +61,7 @@ Partial Public Class frmH0501MH
             With gobjSName.mudtSNAME(0)
                 .mintKAISYA = gintIni会社
                 .mintMAIN = 93
-                .mlngSUB = drList("SKUBN3")
+                .mlngSUB = lngKey
             End With
             If 0 < lngKey AndAlso gobjSName.fncその他名_get Then
                 drList("SNAME3_NM") = gobjSName.mudtSNAME(0).mstrNM
@@ -115,15 +115,15 @@ Partial Public Class frmH0501MH
 
         If chkPrint.Checked Then
             ''データセットのインスタンスを用意する
-            Dim rptSample As New rptURTZ()
-            rptSample.DataSource = gdtbPrint
-            rptSample.Document.Printer.Landscape = True
-            rptSample.Document.Printer.PrinterName = lblPrinter.Text
+            Dim rpt納品書 As New rptURTZ()
+            rpt納品書.DataSource = gdtbPrint
+            rpt納品書.Document.Printer.Landscape = True
+            rpt納品書.Document.Printer.PrinterName = lblPrinter.Text
 
             ' Run must come before Print; the document has no pages until the report has been
             ' generated.
-            rptSample.Run()
-            GrapeCity.ActiveReports.PrintExtension.Print(rptSample.Document, False, False, True)
+            rpt納品書.Run()
+            GrapeCity.ActiveReports.PrintExtension.Print(rpt納品書.Document, False, False, True)
         End If
 
         CntFP.mcntFPintPbar(1) = 50
@@ -154,7 +154,7 @@ Partial Public Class frmH0501MH
         Return True
     End Function
 
-    Private Sub mrsMeisai_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mrsMeisai.LostFocus
+    Private Sub mrsMeisai_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles mrsMeisai.LostFocus
         Dim intRow As Integer
 
         ' Cleared first so an empty grid leaves 0 in glngMrsJAN rather than the JAN of a previous
@@ -167,17 +167,15 @@ Partial Public Class frmH0501MH
 
     End Sub
 
-    Private Sub frmH0501YA_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+    Private Sub frmH0501MH_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
 
     End Sub
 
-    Private Sub frmH0501YA_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseCaptureChanged
+    Private Sub frmH0501MH_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseCaptureChanged
 
     End Sub
 
     Private Sub subInit_HeadPanel()
-        Dim intI As Integer
-
         With CntHP
             .mcntHP_Init()
 
@@ -229,16 +227,16 @@ Partial Public Class frmH0501MH
             ' hides as one unit. mctrlKey has no entry of its own for it.
             .chkReceipt.Tag = 2
 
-            mctrlKey(1) = .cboKUBUN
-            mctrlKey(2) = .chkPrint
-            mctrlKey(3) = .txtTenpo
-            mctrlKey(4) = .txt顧客
-            mctrlKey(5) = .txt客層
-            mctrlKey(6) = .txtTanto
-            mctrlKey(7) = .txtBiko
-            mctrlKey(8) = .txtRegi
-            mctrlKey(9) = .txtDDate
-            mctrlKey(10) = .txtDenp
+            mctrlKey(KeyCtrl.区分) = .cboKUBUN
+            mctrlKey(KeyCtrl.納品書印刷) = .chkPrint
+            mctrlKey(KeyCtrl.店舗) = .txtTenpo
+            mctrlKey(KeyCtrl.顧客) = .txt顧客
+            mctrlKey(KeyCtrl.客層) = .txt客層
+            mctrlKey(KeyCtrl.担当者) = .txtTanto
+            mctrlKey(KeyCtrl.備考) = .txtBiko
+            mctrlKey(KeyCtrl.レジ番号) = .txtRegi
+            mctrlKey(KeyCtrl.売上日付) = .txtDDate
+            mctrlKey(KeyCtrl.伝票番号) = .txtDenp
 
         End With
 
@@ -254,94 +252,94 @@ Partial Public Class frmH0501MH
             .mcntFPintF_FUNC(0) = True
 
             '確定・中止
-            .mcntFPintF_FUNC(1) = True
-            .mcntFPstrL_NAME(1) = "F1"
-            .mcntFPstrB_NAME(1) = "終了"
-            .mcntFPcolBColor(1) = Color.LightCoral
-            .mcntFPcolFColor(1) = Color.Black
+            .mcntFPintF_FUNC(F終了) = True
+            .mcntFPstrL_NAME(F終了) = "F1"
+            .mcntFPstrB_NAME(F終了) = "終了"
+            .mcntFPcolBColor(F終了) = Color.LightCoral
+            .mcntFPcolFColor(F終了) = Color.Black
 
-            .mcntFPintF_FUNC(3) = False
-            .mcntFPstrL_NAME(3) = "F3"
-            .mcntFPstrB_NAME(3) = "中止"
-            .mcntFPcolBColor(3) = Color.LightPink
-            .mcntFPcolFColor(3) = Color.Red
+            .mcntFPintF_FUNC(F中止) = False
+            .mcntFPstrL_NAME(F中止) = "F3"
+            .mcntFPstrB_NAME(F中止) = "中止"
+            .mcntFPcolBColor(F中止) = Color.LightPink
+            .mcntFPcolFColor(F中止) = Color.Red
 
-            .mcntFPintF_FUNC(5) = False
-            .mcntFPstrL_NAME(5) = "F5"
-            .mcntFPstrB_NAME(5) = "会計"
-            .mcntFPcolBColor(5) = gcolB会計
-            .mcntFPcolFColor(5) = gcolF会計
+            .mcntFPintF_FUNC(F会計) = False
+            .mcntFPstrL_NAME(F会計) = "F5"
+            .mcntFPstrB_NAME(F会計) = "会計"
+            .mcntFPcolBColor(F会計) = gcolB会計
+            .mcntFPcolFColor(F会計) = gcolF会計
 
-            .mcntFPintF_FUNC(6) = False
-            .mcntFPstrL_NAME(6) = "F6"
-            .mcntFPstrB_NAME(6) = "新規"
-            .mcntFPcolBColor(6) = gcolB新規
-            .mcntFPcolFColor(6) = gcolF新規
+            .mcntFPintF_FUNC(F新規) = False
+            .mcntFPstrL_NAME(F新規) = "F6"
+            .mcntFPstrB_NAME(F新規) = "新規"
+            .mcntFPcolBColor(F新規) = gcolB新規
+            .mcntFPcolFColor(F新規) = gcolF新規
 
-            .mcntFPintF_FUNC(7) = False
-            .mcntFPstrL_NAME(7) = "F7"
-            .mcntFPstrB_NAME(7) = "変更"
-            .mcntFPcolBColor(7) = gcolB変更
-            .mcntFPcolFColor(7) = gcolF変更
+            .mcntFPintF_FUNC(F変更) = False
+            .mcntFPstrL_NAME(F変更) = "F7"
+            .mcntFPstrB_NAME(F変更) = "変更"
+            .mcntFPcolBColor(F変更) = gcolB変更
+            .mcntFPcolFColor(F変更) = gcolF変更
 
-            .mcntFPintF_FUNC(8) = False
-            .mcntFPstrL_NAME(8) = "F8"
-            .mcntFPstrB_NAME(8) = "削除"
-            .mcntFPcolBColor(8) = gcolB削除
-            .mcntFPcolFColor(8) = gcolF削除
+            .mcntFPintF_FUNC(F削除) = False
+            .mcntFPstrL_NAME(F削除) = "F8"
+            .mcntFPstrB_NAME(F削除) = "削除"
+            .mcntFPcolBColor(F削除) = gcolB削除
+            .mcntFPcolFColor(F削除) = gcolF削除
 
-            .mcntFPintF_FUNC(9) = False
-            .mcntFPstrL_NAME(9) = "F9"
-            .mcntFPstrB_NAME(9) = "印刷"
-            .mcntFPcolBColor(9) = gcolB印字
-            .mcntFPcolFColor(9) = gcolF印字
+            .mcntFPintF_FUNC(F印刷) = False
+            .mcntFPstrL_NAME(F印刷) = "F9"
+            .mcntFPstrB_NAME(F印刷) = "印刷"
+            .mcntFPcolBColor(F印刷) = gcolB印字
+            .mcntFPcolFColor(F印刷) = gcolF印字
 
-            .mcntFPintF_FUNC(11) = False
-            .mcntFPstrL_NAME(11) = "F11"
-            .mcntFPstrB_NAME(11) = "検索"
-            .mcntFPcolBColor(11) = Color.LightGray
-            .mcntFPcolFColor(11) = Color.Black
+            .mcntFPintF_FUNC(F検索) = False
+            .mcntFPstrL_NAME(F検索) = "F11"
+            .mcntFPstrB_NAME(F検索) = "検索"
+            .mcntFPcolBColor(F検索) = Color.LightGray
+            .mcntFPcolFColor(F検索) = Color.Black
 
-            .mcntFPintF_FUNC(12) = False
-            .mcntFPstrL_NAME(12) = "F12"
-            .mcntFPstrB_NAME(12) = gstrFunc12Nm
-            .mcntFPcolBColor(12) = Color.WhiteSmoke
-            .mcntFPcolFColor(12) = Color.DarkGreen
+            .mcntFPintF_FUNC(F実行) = False
+            .mcntFPstrL_NAME(F実行) = "F12"
+            .mcntFPstrB_NAME(F実行) = gstrFunc12Nm
+            .mcntFPcolBColor(F実行) = Color.WhiteSmoke
+            .mcntFPcolFColor(F実行) = Color.DarkGreen
 
             ' Slots 13 to 24 are a second set on the same keys: slot n+12 is labelled like slot n.
             ' So 13, 15 and 17 are F1, F3 and F5 again, and 19 and 20 are F7 and F8.
-            .mcntFPintF_FUNC(13) = True
-            .mcntFPstrL_NAME(13) = "F1 "
-            .mcntFPstrB_NAME(13) = "担当者"
-            .mcntFPcolBColor(13) = Color.LightGray
-            .mcntFPcolFColor(13) = Color.Black
+            .mcntFPintF_FUNC(F担当) = True
+            .mcntFPstrL_NAME(F担当) = "F1 "
+            .mcntFPstrB_NAME(F担当) = "担当者"
+            .mcntFPcolBColor(F担当) = Color.LightGray
+            .mcntFPcolFColor(F担当) = Color.Black
 
-            .mcntFPintF_FUNC(15) = True
-            .mcntFPstrL_NAME(15) = "F3 "
-            .mcntFPstrB_NAME(15) = "印刷ｸﾘｱ"
-            .mcntFPcolBColor(15) = Color.LightPink
-            .mcntFPcolFColor(15) = Color.Red
+            .mcntFPintF_FUNC(F印刷ｸﾘｱ) = True
+            .mcntFPstrL_NAME(F印刷ｸﾘｱ) = "F3 "
+            .mcntFPstrB_NAME(F印刷ｸﾘｱ) = "印刷ｸﾘｱ"
+            .mcntFPcolBColor(F印刷ｸﾘｱ) = Color.LightPink
+            .mcntFPcolFColor(F印刷ｸﾘｱ) = Color.Red
 
-            .mcntFPintF_FUNC(17) = True
-            .mcntFPstrL_NAME(17) = "F5 "
-            .mcntFPstrB_NAME(17) = "設定"
-            .mcntFPcolBColor(17) = Color.LightGray
-            .mcntFPcolFColor(17) = Color.Black
+            .mcntFPintF_FUNC(F設定) = True
+            .mcntFPstrL_NAME(F設定) = "F5 "
+            .mcntFPstrB_NAME(F設定) = "設定"
+            .mcntFPcolBColor(F設定) = Color.LightGray
+            .mcntFPcolFColor(F設定) = Color.Black
 
-            .mcntFPintF_FUNC(19) = False
-            .mcntFPstrL_NAME(19) = "F7"
-            .mcntFPstrB_NAME(19) = "商品履歴"
-            .mcntFPcolBColor(19) = gcolB変更
-            .mcntFPcolFColor(19) = gcolF変更
+            .mcntFPintF_FUNC(F商品履歴) = False
+            .mcntFPstrL_NAME(F商品履歴) = "F7"
+            .mcntFPstrB_NAME(F商品履歴) = "商品履歴"
+            .mcntFPcolBColor(F商品履歴) = gcolB変更
+            .mcntFPcolFColor(F商品履歴) = gcolF変更
 
-            .mcntFPintF_FUNC(20) = False
-            .mcntFPstrL_NAME(20) = "F8"
-            .mcntFPstrB_NAME(20) = "顧客履歴"
-            .mcntFPcolBColor(20) = gcolB削除
-            .mcntFPcolFColor(20) = gcolF削除
+            .mcntFPintF_FUNC(F顧客履歴) = False
+            .mcntFPstrL_NAME(F顧客履歴) = "F8"
+            .mcntFPstrB_NAME(F顧客履歴) = "顧客履歴"
+            .mcntFPcolBColor(F顧客履歴) = gcolB削除
+            .mcntFPcolFColor(F顧客履歴) = gcolF削除
 
             ' blnFkeyUse must have an upper bound of at least 24. Slot 0 is not copied.
-            For intI = 1 To 24
+            For intI = 1 To C_MAX_Fkey
                 blnFkeyUse(intI) = .mcntFPintF_FUNC(intI)
             Next
 
@@ -349,7 +347,7 @@ Partial Public Class frmH0501MH
 
     End Sub
 
-    Private Sub subSet_MrsPropaty()
+    Private Sub subSet_MrsProperty()
 
         With mrsMeisai
             ' Both gradient stops are the same color, so alternating rows show a flat tint.
@@ -401,34 +399,32 @@ Partial Public Class frmH0501MH
         ' 項目名,項目Level,デフォ値,tabIndex,tabStop,Focus,入力規制,初期Set,見出
         '-----------------------------------------------------------
 
-        Dim intI As Integer
-
         ' Entry 0 holds only the printer name. Items 1 to 10 follow in Tag order.
         gudt項目Data(0).strName = mXml画面定義.XmlMyPrinter
 
         strData = Split(mXml画面定義.Xml区分, ",")
-        sub各項目定義変換処理(strData, 1)
+        sub各項目定義変換処理(strData, KeyCtrl.区分)
         strData = Split(mXml画面定義.Xml納品書印刷, ",")
-        sub各項目定義変換処理(strData, 2)
+        sub各項目定義変換処理(strData, KeyCtrl.納品書印刷)
 
         strData = Split(mXml画面定義.Xml店舗, ",")
-        sub各項目定義変換処理(strData, 3)
+        sub各項目定義変換処理(strData, KeyCtrl.店舗)
         strData = Split(mXml画面定義.Xml顧客, ",")
-        sub各項目定義変換処理(strData, 4)
+        sub各項目定義変換処理(strData, KeyCtrl.顧客)
 
         strData = Split(mXml画面定義.Xml客層, ",")
-        sub各項目定義変換処理(strData, 5)
+        sub各項目定義変換処理(strData, KeyCtrl.客層)
         strData = Split(mXml画面定義.Xml担当者, ",")
-        sub各項目定義変換処理(strData, 6)
+        sub各項目定義変換処理(strData, KeyCtrl.担当者)
         strData = Split(mXml画面定義.Xml備考, ",")
-        sub各項目定義変換処理(strData, 7)
+        sub各項目定義変換処理(strData, KeyCtrl.備考)
         strData = Split(mXml画面定義.Xmlレジ番号, ",")
-        sub各項目定義変換処理(strData, 8)
+        sub各項目定義変換処理(strData, KeyCtrl.レジ番号)
 
         strData = Split(mXml画面定義.Xml売上日付, ",")
-        sub各項目定義変換処理(strData, 9)
+        sub各項目定義変換処理(strData, KeyCtrl.売上日付)
         strData = Split(mXml画面定義.Xml伝票番号, ",")
-        sub各項目定義変換処理(strData, 10)
+        sub各項目定義変換処理(strData, KeyCtrl.伝票番号)
 
     End Sub
 
@@ -447,7 +443,7 @@ Partial Public Class frmH0501MH
             .intTabStop = CInt(strData(4))      '// intTabStop
             .intFocus = CInt(strData(5))        '// Focus
             .strNewSet = strData(6).Trim '// 入力規制
-            .strMemo1 = strData(7).Trim.TrimEnd     '// 初期Set
+            .strMemo1 = strData(7).Trim     '// 初期Set
             ' Only trailing spaces are removed, so leading spaces in the heading are kept.
             .strMemo2 = strData(8).TrimEnd '// 見出
         End With
@@ -462,37 +458,37 @@ Partial Public Class frmH0501MH
         '-----------------------------------------------------------
 
         With Me
-            subSet画面項目属性(1, .lbl区分, .cboKUBUN)
-            subSet画面項目属性(2, Nothing, .grpPrint)
-            subSet画面項目属性(3, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
-            subSet画面項目属性(4, .lbl顧客CCD, .txt顧客, .lbl顧客NM)
-            subSet画面項目属性(5, .lbl客層CD, .txt客層, .lbl客層NM)
-            subSet画面項目属性(6, .lblTantoCD, .txtTanto, .lblTantoNM)
-            subSet画面項目属性(7, .lblBiko, .txtBiko)
-            subSet画面項目属性(8, .lblRegi, .txtRegi)
-            subSet画面項目属性(9, .lblDDate, .txtDDate)
-            subSet画面項目属性(10, .lblDenp, .txtDenp)
+            subSet画面項目属性(KeyCtrl.区分, .lbl区分, .cboKUBUN)
+            subSet画面項目属性(KeyCtrl.納品書印刷, Nothing, .grpPrint)
+            subSet画面項目属性(KeyCtrl.店舗, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
+            subSet画面項目属性(KeyCtrl.顧客, .lbl顧客CCD, .txt顧客, .lbl顧客NM)
+            subSet画面項目属性(KeyCtrl.客層, .lbl客層CD, .txt客層, .lbl客層NM)
+            subSet画面項目属性(KeyCtrl.担当者, .lblTantoCD, .txtTanto, .lblTantoNM)
+            subSet画面項目属性(KeyCtrl.備考, .lblBiko, .txtBiko)
+            subSet画面項目属性(KeyCtrl.レジ番号, .lblRegi, .txtRegi)
+            subSet画面項目属性(KeyCtrl.売上日付, .lblDDate, .txtDDate)
+            subSet画面項目属性(KeyCtrl.伝票番号, .lblDenp, .txtDenp)
         End With
     End Sub
 
 
-    Private Sub subSet画面項目属性(ByVal intI As Integer, ByVal lbl項目名 As System.Windows.Forms.Label, ByVal NnsTxt As System.Windows.Forms.Control, Optional ByVal lblコメント As System.Windows.Forms.Label = Nothing)
+    Private Sub subSet画面項目属性(ByVal intI As Integer, ByVal lbl項目名 As System.Windows.Forms.Label, ByVal ctrl入力 As System.Windows.Forms.Control, Optional ByVal lblコメント As System.Windows.Forms.Label = Nothing)
         '-----------------------------------------------------------
         '項目毎の画面表示の有無、タブストップ、タブオーダー設定
         '-----------------------------------------------------------
 
         If lbl項目名 IsNot Nothing Then lbl項目名.Visible = False
-        NnsTxt.Visible = False
+        ctrl入力.Visible = False
         If lblコメント IsNot Nothing Then lblコメント.Visible = False
 
         With gudt項目Data(intI)
             If .intLevel > 0 Then
                 If lbl項目名 IsNot Nothing Then lbl項目名.Visible = True
-                NnsTxt.Visible = True
+                ctrl入力.Visible = True
                 If lbl項目名 IsNot Nothing Then lbl項目名.Text = Trim(.strName)
-                NnsTxt.TabIndex = .intIndex
+                ctrl入力.TabIndex = .intIndex
                 ' Any nonzero value turns the tab stop on.
-                NnsTxt.TabStop = CBool(.intTabStop)
+                ctrl入力.TabStop = CBool(.intTabStop)
                 If lblコメント IsNot Nothing Then lblコメント.Visible = True
             End If
         End With
@@ -510,12 +506,12 @@ Partial Public Class frmH0501MH
 
     Private Sub txtDenp_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDenp.KeyDown
         Dim strMsg As String = ""
-        Dim intCntDama As Integer
+        Dim intDenpCount As Integer
 
         If e.KeyCode <> Keys.Enter Then Return
 
         Select Case genmMode
-            Case cModeTorokuInit
+            Case 処理Mode.新規
                 ' In new-entry mode a blank slip number is filled with the next sequence number
                 ' from the database.
                 If txtDenp.Text = "" Then
@@ -526,11 +522,11 @@ Partial Public Class frmH0501MH
 
                 If Not fncCheck_HeddaKeyValue() Then Exit Select
                 ' 既に伝票があれば処理を終了する
-                intCntDama = fncGetDenpCount()
+                intDenpCount = fncGetDenpCount()
 
                 ' For a duplicate slip, the header stays editable so a different number can be
                 ' entered.
-                If intCntDama > 0 Then
+                If intDenpCount > 0 Then
                     strMsg = "既にこの伝票はあります。" & _
                                      " 処理を中止します。"
                     ' 処理系でtolo無しのメッセージ
@@ -561,9 +557,9 @@ Partial Public Class frmH0501MH
                 ''処理区分変更時のＦキー状態を設定
                 sub処理区分Fkey設定(genmMode)
                 mrsMeisai.Focus()
-            ' Continuation and change modes load an existing slip. The screen is filled only when
-            ' the fetch succeeds.
-            Case cModeTorokuNext, cModeHenkou
+            ' Change and delete modes load an existing slip. The screen is filled only when the
+            ' fetch succeeds.
+            Case 処理Mode.削除, 処理Mode.変更
                 ' 既にこの伝票あるかを確認
                 If Not fncCheck_HeddaKey検索() Then Exit Select
                 ' 売上伝票 1伝票 対象取得
@@ -594,18 +590,18 @@ Partial Public Class frmH0501MH
         '-------------------------------------------------------------------------------
 
         Dim blnRet As Boolean
-        Dim blnAns As DialogResult
+        Dim dlgResult As DialogResult
         Dim lngTMP_CCD As Long
         Dim strMsg As String
         Dim clsJAN As cls共通.mClsＪＡＮ管理
 
         lngTMP_CCD = fncCheck_CLng(txt顧客.Text)
         ' 特殊処理 ===================================================
-        If 0 < gintKYAKU_Lable_CD Then
+        If 0 < gintKYAKU_Label_CD Then
             ' デバッグ用 得意先コードを宝くじ番号に設定
             clsJAN = gobj共通JAN
             clsJAN.mlngInJAN = lngTMP_CCD
-            clsJAN.mintKYAKU_Label_CD = gintKYAKU_Lable_CD
+            clsJAN.mintKYAKU_Label_CD = gintKYAKU_Label_CD
             If clsJAN.Fnc顧客ラベル処理() Then
                 lngTMP_CCD = clsJAN.mlngOutJAN
                 txt顧客.Text = gobj共通JAN.mlngOutJAN.ToString
@@ -634,10 +630,10 @@ Partial Public Class frmH0501MH
                      Format(lngTMP_CCD, "0") & " は削除されています。" & vbCrLf
             strMsg = strMsg & Replace(lbl顧客CCD.Text, "*", "") & " に登録してもいいですか　？"
             ' Defaults to No, so pressing Enter does not accept a deleted customer.
-            blnAns = MessageBox.Show(strMsg, "確認", MessageBoxButtons.YesNo, _
+            dlgResult = MessageBox.Show(strMsg, "確認", MessageBoxButtons.YesNo, _
                                      MessageBoxIcon.Question, _
                                      MessageBoxDefaultButton.Button2)
-            If blnAns = DialogResult.No Then
+            If dlgResult = DialogResult.No Then
                 ' Declining resets the code to 0 and also clears the shared lookup results in
                 ' gFrmMs_Get.
                 txt顧客.Text = "0"

@@ -4,8 +4,8 @@ Partial Class frmH0501MH
     ''' <summary>
     ''' Indexes 1 to 24 stand for F1 to F24; index 0 is never read.
     ''' </summary>
-    Private mblnFkeyUse(24) As Boolean
-    Private mctrlKey(10) As System.Windows.Forms.Control
+    Private mblnFkeyUse(C_MAX_Fkey) As Boolean
+    Private mctrlKey(C_MAX_項目) As System.Windows.Forms.Control
     Private mint総合計額 As Integer = 0
     Private mblnDoubleAction As Boolean = False
     Private mblnCalledFromMenu As Boolean = False
@@ -31,14 +31,14 @@ Partial Class frmH0501MH
         gobjCommDB = objCommDB
     End Sub
 
-    Private Sub frmH0501YA_ForeColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ForeColorChanged
+    Private Sub frmH0501MH_ForeColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ForeColorChanged
 
     End Sub
 
     '-------------------------------------------------------------------------------
     ' フォームロード
     '-------------------------------------------------------------------------------
-    Private Sub frmH0501YA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmH0501MH_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim objVerInfo As System.Diagnostics.FileVersionInfo
 
         ' Without a passed-in object the screen runs on its own and creates its own connection.
@@ -62,7 +62,7 @@ Partial Class frmH0501MH
         subXml_画面定義_Read()
         subInit_HeadPanel()
         subInit_FuncPanel(mblnFkeyUse)
-        subSet_MrsPropaty()
+        subSet_MrsProperty()
 
         mblnModeASP = False
         objVerInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(gstrAPL_PATH & "\clsCommDB.dll")
@@ -71,7 +71,7 @@ Partial Class frmH0501MH
         End If
     End Sub
 
-    Private Sub frmH0501YA_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmH0501MH_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         sub画面初期化(True)
         subFkey_Function()
         CntHP.mcntHP_Disp()
@@ -81,7 +81,7 @@ Partial Class frmH0501MH
         subInitDB()
     End Sub
 
-    Private Sub frmH0501YA_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmH0501MH_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         gobjCommDB.Xml初期設定.Xml担当者 = glngIni担当者.ToString
         gobjCommDB.Xml初期設定.Xml担当Level = Format(gintIni担当Level, "0")
         gobjCommDB.Xml初期設定.XmlCSV_WRITE_PATHLast = gstrIniCSV_WRITE_PATHLast
@@ -164,7 +164,7 @@ Partial Class frmH0501MH
 
         ' 99999 leaves the store selectable. Any other value fixes the store to that code and
         ' locks both store controls.
-        If gintIni処理店舗 <> 99999 Then
+        If gintIni処理店舗 <> C_本部店舗 Then
             txtTenpo.Text = gintIni処理店舗.ToString
             txtTenpo.Enabled = False
             lblTenpoNM.Text = modH0501MF_Get.fncGetNM_MyTable(modH0501MF_Get.gdtbTENPO, gintIni処理店舗)
@@ -181,7 +181,7 @@ Partial Class frmH0501MH
     Private Sub subFkey_Function()
         Dim intI As Integer
 
-        For intI = 1 To 24
+        For intI = 1 To C_MAX_Fkey
             CntFP.mcntFPintF_FUNC(intI) = mblnFkeyUse(intI)
         Next
         CntFP.cntsubFP_Disp(1)
@@ -211,7 +211,7 @@ Partial Class frmH0501MH
         ' function keys and detail arrays are reset only on a False call.
         If Not blnKeyInit Then
             With Me
-                If gintIni処理店舗 = 99999 And Not .txtTenpo.Enabled Then
+                If gintIni処理店舗 = C_本部店舗 And Not .txtTenpo.Enabled Then
                     .txtTenpo.Enabled = True
                     .cboTenpo.Enabled = True
                 End If
@@ -222,25 +222,25 @@ Partial Class frmH0501MH
                 If .txt小計値引.Enabled Then .txt小計値引.Enabled = False
             End With
 
-            mblnFkeyUse(1) = True
-            mblnFkeyUse(3) = True
-            mblnFkeyUse(6) = True
-            mblnFkeyUse(7) = True
-            mblnFkeyUse(8) = True
-            mblnFkeyUse(9) = True
+            mblnFkeyUse(F終了) = True
+            mblnFkeyUse(F中止) = True
+            mblnFkeyUse(F新規) = True
+            mblnFkeyUse(F変更) = True
+            mblnFkeyUse(F削除) = True
+            mblnFkeyUse(F印刷) = True
             ' F11 (slip search) is only meaningful for change or delete, where an existing slip is
             ' loaded.
             If genmMode = 処理Mode.新規 Then
-                mblnFkeyUse(11) = False
+                mblnFkeyUse(F検索) = False
             Else
-                mblnFkeyUse(11) = True
+                mblnFkeyUse(F検索) = True
             End If
-            mblnFkeyUse(12) = False
-            mblnFkeyUse(13) = True
-            mblnFkeyUse(17) = Not mblnModeASP
-            mblnFkeyUse(5) = False
-            mblnFkeyUse(19) = True
-            mblnFkeyUse(20) = True
+            mblnFkeyUse(F実行) = False
+            mblnFkeyUse(F担当) = True
+            mblnFkeyUse(F設定) = Not mblnModeASP
+            mblnFkeyUse(F会計) = False
+            mblnFkeyUse(F商品履歴) = True
+            mblnFkeyUse(F顧客履歴) = True
             subFkey_Function()
 
             If 0 < mrsMeisai.RowCount Then mrsMeisai.RowCount = 0
@@ -259,7 +259,7 @@ Partial Class frmH0501MH
         glstData_T28.Clear()
     End Sub
 
-    Private Sub frmH0501YA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmH0501MH_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.ShiftKey
                 CntFP.cntsubFP_Disp(2)
@@ -286,7 +286,7 @@ Partial Class frmH0501MH
         End Select
     End Sub
 
-    Private Sub frmH0501YA_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub frmH0501MH_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.ShiftKey Then CntFP.cntsubFP_Disp(1)
     End Sub
 
@@ -297,7 +297,7 @@ Partial Class frmH0501MH
         Else
             ' For F1, F3 and F13 pressed by mouse, NnsExitCheckSh is turned off and mblnChk_Cancel
             ' set. Both are restored when the mouse event arrives with e False.
-            If 1 = intI Or 3 = intI Or 13 = intI Then
+            If F終了 = intI Or F中止 = intI Or F担当 = intI Then
                 NnsTextBox.NnsTextBox.NnsExitCheckSh = False
                 mblnChk_Cancel = True
             End If
@@ -322,19 +322,18 @@ Partial Class frmH0501MH
         Dim intClrFrom As Integer
         Dim intClrTo As Integer
         Dim frm設定 As frmH0501MH_設定
-        Dim dtToday As Date
 
         Select Case e
-            Case 1
+            Case F終了
                 Close()
 
-            Case 3
+            Case F中止
                 sub画面初期化(False)
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
                 subSetFocus_KeyControl()
 
-            Case 5
+            Case F会計
                 frm会計 = New frmH0501MH_会計
                 With frm会計
                     ' The totals are shown with thousand separators, e.g. "1,234,567". The commas
@@ -373,16 +372,16 @@ Partial Class frmH0501MH
                 frm会計.Dispose()
                 frm会計 = Nothing
 
-            Case 6
+            Case F新規
                 genmMode = 処理Mode.新規
                 sub処理区分画面設定(genmMode)
                 txtDenp.Text = ""
-                mblnFkeyUse(11) = False
-                mblnFkeyUse(5) = False
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F会計) = False
                 subFkey_Function()
                 subSetFocus_KeyControl()
 
-            Case 7
+            Case F変更
                 frmPassChg = Nothing
                 If 0 < gintIni伝票変更Pass Then
                     frmPassChg = New FrmPassWard.frmPassW
@@ -393,13 +392,13 @@ Partial Class frmH0501MH
                 If 0 = gintIni伝票変更Pass OrElse frmPassChg.DialogResult = System.Windows.Forms.DialogResult.Yes Then
                     genmMode = 処理Mode.変更
                     sub処理区分画面設定(genmMode)
-                    mblnFkeyUse(11) = True
-                    mblnFkeyUse(5) = False
+                    mblnFkeyUse(F検索) = True
+                    mblnFkeyUse(F会計) = False
                     subFkey_Function()
                     subSetFocus_KeyControl()
                 End If
 
-            Case 8
+            Case F削除
                 frmPassDel = Nothing
                 If 0 < gintIni伝票変更Pass Then
                     frmPassDel = New FrmPassWard.frmPassW
@@ -408,19 +407,18 @@ Partial Class frmH0501MH
                 If 0 = gintIni伝票変更Pass OrElse frmPassDel.DialogResult = System.Windows.Forms.DialogResult.Yes Then
                     genmMode = 処理Mode.削除
                     sub処理区分画面設定(genmMode)
-                    mblnFkeyUse(11) = True
-                    mblnFkeyUse(5) = False
+                    mblnFkeyUse(F検索) = True
+                    mblnFkeyUse(F会計) = False
                     subFkey_Function()
                     subSetFocus_KeyControl()
                 End If
 
-            Case 9
+            Case F印刷
                 intKbn = cboKUBUN.SelectedIndex + 1
                 ' The batch print range runs from one month ago up to today, as yyyyMMdd integers.
                 ' AddMonths moves day 31 to the last day of a shorter month.
                 intTo = CInt(Format(Today, "yyyyMMdd"))
-                dtToday = Today
-                intFrom = CInt(Format(dtToday.AddMonths(-1), "yyyyMMdd"))
+                intFrom = CInt(Format(Today.AddMonths(-1), "yyyyMMdd"))
                 If genmMode = 処理Mode.新規 Then
                     strSQL = fncMakePrintSQL(intFrom, intTo)
                 Else
@@ -446,14 +444,14 @@ Partial Class frmH0501MH
                 CntFP.cntsubFP_Disp(5)
                 subSetFocus_KeyControl()
 
-            Case 11
+            Case F検索
                 If genmMode = 処理Mode.変更 Or genmMode = 処理Mode.削除 Then
                     If fnc検索_FrmDENP_GET() Then
                         If fncGet_1伝票() Then sub表示_1伝票()
                     End If
                 End If
 
-            Case 12
+            Case F実行
                 ' While mblnDoubleAction is True, F12 is ignored. It is cleared after every run,
                 ' whatever the result.
                 If mblnDoubleAction Then
@@ -470,20 +468,19 @@ Partial Class frmH0501MH
                 End If
                 mblnDoubleAction = False
 
-            Case 13
+            Case F担当
                 mblnChk_Cancel = False
                 fnc検索ByMasterGet(-14, Nothing)
                 CntFP.cntsubFP_Disp(1)
                 subSetFocus_KeyControl()
 
-            Case 15
+            Case F印刷ｸﾘｱ
                 strAsk = "伝票印刷対象となっているデータを" & vbCrLf & "　　印刷対象外に変更します。よろしいですか？"
                 dlgResult = MessageBox.Show(strAsk, "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 If dlgResult = System.Windows.Forms.DialogResult.Yes Then
                     intClrTo = CInt(Format(Today, "yyyyMMdd"))
-                    dtToday = Today
                     ' Clearing covers the last twelve months up to today.
-                    intClrFrom = CInt(Format(dtToday.AddMonths(-12), "yyyyMMdd"))
+                    intClrFrom = CInt(Format(Today.AddMonths(-12), "yyyyMMdd"))
                     If fncUpdatePrintFlg(intClrFrom, intClrTo) Then
                         CntFP.mcntFPstrMsg = " 伝票印刷対象データを対象外に変更しました"
                     Else
@@ -494,7 +491,7 @@ Partial Class frmH0501MH
                 End If
                 CntFP.cntsubFP_Disp(1)
 
-            Case 17
+            Case F設定
                 frm設定 = New frmH0501MH_設定
                 frm設定.ShowDialog()
                 If frm設定.DialogResult = System.Windows.Forms.DialogResult.Yes Then
@@ -511,11 +508,11 @@ Partial Class frmH0501MH
                 frm設定 = Nothing
                 CntFP.cntsubFP_Disp(1)
 
-            Case 19
-                Sub商品売上履歴()
+            Case F商品履歴
+                sub商品売上履歴()
                 CntFP.cntsubFP_Disp(1)
 
-            Case 20
+            Case F顧客履歴
                 sub顧客売上履歴()
                 CntFP.cntsubFP_Disp(1)
         End Select
@@ -535,16 +532,16 @@ Partial Class frmH0501MH
 
         ' gudt項目Data elements 1 to 10 map to the fields in this fixed order. Element 0 is not
         ' saved.
-        mXml画面定義.Xml区分 = fncMake1Line(gudt項目Data(1))
-        mXml画面定義.Xml納品書印刷 = fncMake1Line(gudt項目Data(2))
-        mXml画面定義.Xml店舗 = fncMake1Line(gudt項目Data(3))
-        mXml画面定義.Xml顧客 = fncMake1Line(gudt項目Data(4))
-        mXml画面定義.Xml客層 = fncMake1Line(gudt項目Data(5))
-        mXml画面定義.Xml担当者 = fncMake1Line(gudt項目Data(6))
-        mXml画面定義.Xml備考 = fncMake1Line(gudt項目Data(7))
-        mXml画面定義.Xmlレジ番号 = fncMake1Line(gudt項目Data(8))
-        mXml画面定義.Xml売上日付 = fncMake1Line(gudt項目Data(9))
-        mXml画面定義.Xml伝票番号 = fncMake1Line(gudt項目Data(10))
+        mXml画面定義.Xml区分 = fncMake1Line(gudt項目Data(KeyCtrl.区分))
+        mXml画面定義.Xml納品書印刷 = fncMake1Line(gudt項目Data(KeyCtrl.納品書印刷))
+        mXml画面定義.Xml店舗 = fncMake1Line(gudt項目Data(KeyCtrl.店舗))
+        mXml画面定義.Xml顧客 = fncMake1Line(gudt項目Data(KeyCtrl.顧客))
+        mXml画面定義.Xml客層 = fncMake1Line(gudt項目Data(KeyCtrl.客層))
+        mXml画面定義.Xml担当者 = fncMake1Line(gudt項目Data(KeyCtrl.担当者))
+        mXml画面定義.Xml備考 = fncMake1Line(gudt項目Data(KeyCtrl.備考))
+        mXml画面定義.Xmlレジ番号 = fncMake1Line(gudt項目Data(KeyCtrl.レジ番号))
+        mXml画面定義.Xml売上日付 = fncMake1Line(gudt項目Data(KeyCtrl.売上日付))
+        mXml画面定義.Xml伝票番号 = fncMake1Line(gudt項目Data(KeyCtrl.伝票番号))
 
         serializer.Serialize(sw, mXml画面定義)
         sw.Close()
@@ -561,9 +558,8 @@ Partial Class frmH0501MH
                 pnlTAIL.BackColor = gcolB新規
                 lbl処理区分.Text = gstr新規処理
                 lbl処理区分.ForeColor = gcolF新規
-                lbl処理区分.Text = gstr新規処理
                 mrsMeisai.ReadOnly = False
-                CntFP.mcntFPstrB_NAME(12) = gstrFunc12Nm
+                CntFP.mcntFPstrB_NAME(F実行) = gstrFunc12Nm
                 ' New slips always use register 999, and the field is locked. Change and delete
                 ' unlock it to find an existing slip.
                 txtRegi.Text = "999"
@@ -577,7 +573,7 @@ Partial Class frmH0501MH
                 ' This second assignment is the one that shows.
                 lbl処理区分.Text = gstr変更処理
                 mrsMeisai.ReadOnly = False
-                CntFP.mcntFPstrB_NAME(12) = gstrFunc12Nm
+                CntFP.mcntFPstrB_NAME(F実行) = gstrFunc12Nm
                 txtRegi.Enabled = True
             Case 処理Mode.削除
                 BackColor = gcolB削除
@@ -589,7 +585,7 @@ Partial Class frmH0501MH
                 ' In delete mode the details are read-only, and F12 is captioned 実行 instead of the
                 ' usual name.
                 mrsMeisai.ReadOnly = True
-                CntFP.mcntFPstrB_NAME(12) = "実行"
+                CntFP.mcntFPstrB_NAME(F実行) = "実行"
                 txtRegi.Enabled = True
         End Select
     End Sub

@@ -34,7 +34,7 @@ Module modH0501MH
     Public gintIni端末 As Integer
     Public gstrIni端末名称 As String
     Public glngIni担当者 As Int64
-    Public gintInt複数起動 As Integer
+    Public gintIni複数起動 As Integer
     Public gstrIniオラクル As String
     Public gstrIniCSV_READ_PATH As String
     Public gstrIniCSV_READ_PATHLast As String
@@ -128,16 +128,9 @@ Module modH0501MH
         削除
     End Enum
 
-    ' txtDenp_KeyDown の分岐: 新規は新しい伝票番号、変更・削除は入力された伝票を読む
-    Public Const cModeTorokuInit As 処理Mode = 処理Mode.新規
-    Public Const cModeTorokuNext As 処理Mode = 処理Mode.削除
-    Public Const cModeHenkou As 処理Mode = 処理Mode.変更
 
 
-    ''' <summary>
-    ''' New on an enum gives its zero value, so the mode starts as 新規.
-    ''' </summary>
-    Public genmMode As New 処理Mode
+    Public genmMode As 処理Mode = 処理Mode.新規
     Public gblnFlgGuidMsg残す As Boolean = False
 
     Public Structure T_取引行
@@ -180,7 +173,7 @@ Module modH0501MH
     Public gstrFunc12Nm As String = "全現金"
     Public gintMaxGYO As Integer = C_MAX_GYO
     Public gint小計値引区分 As Integer = 0
-    Public gintKYAKU_Lable_CD As Integer = 0
+    Public gintKYAKU_Label_CD As Integer = 0
     Public gint値引端数処理 As Integer = 0
     Public gintRound原価 As Integer = 0
     Public gintRound売価 As Integer = 0
@@ -327,7 +320,7 @@ Module modH0501MH
             gintIni端末 = gobjCommDB.Xml初期設定.Xml端末
             gstrIni端末名称 = gobjCommDB.Xml初期設定.Xml端末名称
             glngIni担当者 = gobjCommDB.Xml初期設定.Xml担当者
-            gintInt複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
+            gintIni複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
             gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル
             gstrIniCSV_READ_PATH = gobjCommDB.Xml初期設定.XmlCSV_READ_PATH
             gstrIniCSV_READ_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast
@@ -436,20 +429,20 @@ Module modH0501MH
                 ' Substring throw, and a value that is not a real date makes DateTime.Parse throw.
                 ' Nothing here catches either one.
                 strWork = strWork.Substring(0, 4) & "/" & strWork.Substring(4, 2) & "/" & strWork.Substring(6, 2)
-                Dim DateValue1 As Date = DateTime.Parse(strWork)
+                Dim dtLockDate As Date = DateTime.Parse(strWork)
                 ' The day after the lock date decides the closing month. A lock date on a month's
                 ' last day moves gintLockDateEnd to the end of the next month, and any other day
                 ' keeps it in the same month.
-                Dim Date1 As Date = DateValue1.AddDays(1)
+                Dim dtNextDay As Date = dtLockDate.AddDays(1)
 
                 ' Stepping back from the first day of the following month gives the true last day,
                 ' including 28 or 29 for February, without working out month lengths.
-                Dim Date11 As New Date(Date1.Year, Date1.Month, 1)
-                Dim DateValue As Date = Date11.AddMonths(1)
-                Dim dt As Date = DateValue.AddDays(-1)
+                Dim dtMonthStart As New Date(dtNextDay.Year, dtNextDay.Month, 1)
+                Dim dtNextMonthStart As Date = dtMonthStart.AddMonths(1)
+                Dim dtMonthEnd As Date = dtNextMonthStart.AddDays(-1)
                 ' Format returns a "yyyyMMdd" string, which is implicitly converted back to an
                 ' Integer.
-                gintLockDateEnd = Format(dt, "yyyyMMdd")       ''対象月の末日
+                gintLockDateEnd = Format(dtMonthEnd, "yyyyMMdd")       ''対象月の末日
 
                 gint端数処理 = .mudtSYSTM(0).mintHASU
                 ' The line limit goes back to 100 on every call. Only a positive URDENGYO replaces
@@ -551,10 +544,10 @@ Module modH0501MH
             .mudtSNAME(0).mintMAIN = 999
             .mudtSNAME(0).mlngSUB = 63
 
-            gintKYAKU_Lable_CD = 0
+            gintKYAKU_Label_CD = 0
 
             If gobjSName.fncその他名_get = True Then
-                gintKYAKU_Lable_CD = Convert.ToInt32(.mudtSNAME(0).mdecVALUE1)
+                gintKYAKU_Label_CD = Convert.ToInt32(.mudtSNAME(0).mdecVALUE1)
             End If
 
             '値引時の端数処理
@@ -829,13 +822,7 @@ Module modH0501MH
     ''' </summary>
     Public Function CalcParBudumiGaku(ByVal decDKIN As Decimal, ByVal decBUDUMI_P As Decimal) As Decimal
 
-        Dim decRtn As Decimal
-
-        decRtn = CDec(0)
-
-        decRtn = Math.Truncate(CDec(decBUDUMI_P / 100) * decDKIN)
-
-        Return decRtn
+        Return Math.Truncate(decBUDUMI_P / 100 * decDKIN)
 
     End Function
 

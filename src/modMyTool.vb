@@ -6,7 +6,7 @@ Friend Module modMyTool
     ''' <param name="strValue"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function fcCheckDate(strValue As String) As String
+    Public Function fncCheckDate(strValue As String) As String
         Dim strReturn As String
         Dim intDate As Integer
 
@@ -122,10 +122,10 @@ Friend Module modMyTool
         End If
 
         With gobj共通TAX
-            .mdecTAXOutData = CDec(dec税抜額)
-            .mintInType = CInt(int端数処理)
-            .mintInKeta = CInt(0)
-            .mintInHandanKeta = CInt(1)
+            .mdecTAXOutData = dec税抜額
+            .mintInType = int端数処理
+            .mintInKeta = 0
+            .mintInHandanKeta = 1
             ' mintTAX takes a whole number. CInt rounds half to even, so a rate of 8.5 would be
             ' passed as 8.
             .mintTAX = CInt(Tax)
@@ -188,10 +188,10 @@ Friend Module modMyTool
         End If
 
         With gobj共通TAX
-            .mdecTAXInData = CDec(dec税込額)
-            .mintInType = CInt(int端数処理)
-            .mintInKeta = CInt(0)
-            .mintInHandanKeta = CInt(1)
+            .mdecTAXInData = dec税込額
+            .mintInType = int端数処理
+            .mintInKeta = 0
+            .mintInHandanKeta = 1
             .mintTAX = CInt(Tax)
 
             .subTAXOut()
@@ -243,7 +243,7 @@ Friend Module modMyTool
     ''' </summary>
     ''' <param name="sender">コントロール</param>
     ''' <returns>True:成功</returns>
-    Public Function subShowCalendar(ByVal sender As Object, Optional owner As IWin32Window = Nothing) As Boolean
+    Public Function fncShowCalendar(ByVal sender As Object, Optional owner As IWin32Window = Nothing) As Boolean
 
 
         ' sender must be a Control. For a disabled control the function returns False without
@@ -254,8 +254,7 @@ Friend Module modMyTool
             frm.Text = "年月日の選択"
             ' The popup opens at the control's bottom-left corner, in screen coordinates.
             Dim P As New Point(0, conWk.Height)
-            Dim pos As Point = conWk.PointToScreen(P)
-            frm.Location = pos
+            frm.Location = conWk.PointToScreen(P)
             frm.Ini週開始曜日 = gintIni週開始曜日
             ' Text that is not a valid yyyyMMdd after removing slashes falls back to
             ' gintSTART_Date.
@@ -402,38 +401,36 @@ Friend Module modMyTool
     ''' <summary>
     ''' 指定された長さのテキストがなければ、空白を追加する
     ''' </summary>
-    ''' <param name="strSorce">文字列</param>
+    ''' <param name="strSource">文字列</param>
     ''' <param name="intWidth">指定された文字数</param>
     ''' <returns>指定された長さの文字列</returns>
     ''' <remarks></remarks>
-    Public Function fncPadRightByte(strSorce As String, intWidth As Integer) As String
-        fncPadRightByte = strSorce
+    Public Function fncPadRightByte(strSource As String, intWidth As Integer) As String
+        fncPadRightByte = strSource
         ' Width is counted in Shift_JIS bytes, so a full-width character counts 2. For example,
         ' "ab" at width 5 gives "ab" plus three spaces. Longer text is returned uncut.
-        Dim i As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strSorce)
+        Dim i As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strSource)
 
         If intWidth > i Then
-            fncPadRightByte = strSorce & Space(intWidth - i)
+            fncPadRightByte = strSource & Space(intWidth - i)
         End If
     End Function
     ''' <summary>
     ''' 指定されたバイト数に縮める
     ''' </summary>
-    ''' <param name="strSorce">文字列</param>
+    ''' <param name="strSource">文字列</param>
     ''' <param name="intWidth">バイト数(半角が1)</param>
     ''' <returns>指定された長さのバイト数</returns>
     ''' <remarks></remarks>
-    Public Function fncTrimByteSize(ByVal strSorce As String, ByVal intWidth As Integer) As String
+    Public Function fncTrimByteSize(ByVal strSource As String, ByVal intWidth As Integer) As String
         Dim i As Integer
-        Dim len As Integer
         ' Concatenating with "" turns Nothing into "", so the loop is skipped and "" is returned.
-        Dim ret As String = "" & strSorce
-        len = ret.Length
-        i = len
+        Dim ret As String = "" & strSource
+        i = ret.Length
         ' Characters are dropped from the end until the byte count fits. Six full-width characters
         ' (12 bytes) at width 10 become five.
         Do While (i >= 1)
-            ret = strSorce.Substring(0, i)
+            ret = strSource.Substring(0, i)
             Dim t = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(ret)
             If t <= intWidth Then
                 Exit Do

@@ -43,7 +43,7 @@ Friend Module modSK_Tool
     Public Function fncGetSIZE_NM(intSIZEKUBN As Integer, intSIZENO As Integer, Optional intBUMON As Integer = 0) As String
         ' Names are cut to 10 Shift_JIS bytes, which is at most five full-width characters.
         Dim intDefaultSize As Integer = 10
-        Dim IniSIZEKUBN As Integer = intSIZEKUBN
+        Dim intSIZEKUBN_Use As Integer = intSIZEKUBN
 
         ' A department code replaces intSIZEKUBN with that department's size class. An unknown
         ' department returns empty rather than falling back to the argument.
@@ -55,7 +55,7 @@ Friend Module modSK_Tool
             gobjBumon.mudtBUMON(0).mintCD = intBUMON
 
             If gobjBumon.fnc部門_get() Then
-                IniSIZEKUBN = gobjBumon.mudtBUMON(0).mintSIZEKUBN
+                intSIZEKUBN_Use = gobjBumon.mudtBUMON(0).mintSIZEKUBN
             Else
                 Return ""
             End If
@@ -63,7 +63,7 @@ Friend Module modSK_Tool
 
         With gobjSName
             .mintKaisya = gintIni会社
-            .mintMain = IniSIZEKUBN
+            .mintMain = intSIZEKUBN_Use
             .mlngSub = intSIZENO
         End With
         If gobjSName.fncSname_Check() Then
@@ -83,9 +83,7 @@ Friend Module modSK_Tool
     '''********************************************************************************
     Public Function fncGetBumonNMForTag(intBUMON As Integer, intKIKAKMEISAI As Integer) As String
         '2015.03.06 廃番・従来部門対応
-        Dim strBumonNm As String = ""
-
-        Return strBumonNm
+        Return ""
 
     End Function
 

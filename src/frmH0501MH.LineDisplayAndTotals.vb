@@ -119,8 +119,8 @@ Partial Public Class frmH0501MH
     Private Function fncCell_URKIN(ByVal intMRow As Integer, ByVal decURKIN_N As Decimal, ByVal bln矢印key As Boolean) As Boolean
         Dim intLine As Integer = intMRow + 1
         Dim blnチェック As Boolean = False
-        Dim dec税抜額 As Decimal '＝下代
-        Dim dec税込額 As Decimal '＝上代
+        Dim dec税込値引額 As Decimal '＝下代
+        Dim dec税抜値引額 As Decimal '＝上代
         Dim intDDate As Integer = modMyTool.fncCheck_CInt(txtDDate.Text)
 
         With gudtMeisai(intLine)
@@ -139,8 +139,8 @@ Partial Public Class frmH0501MH
                             ' The markdown (UKIN - URKIN) is converted with fncGet税込額 and
                             ' subtracted from UKINS, so rounding applies to the difference
                             ' rather than to the new price.
-                            dec税抜額 = modMyTool.fncGet税込額(.decUKIN - .decURKIN, gint端数処理, .intBUMON, intDDate)
-                            .decURKINS = .decUKINS - dec税抜額
+                            dec税込値引額 = modMyTool.fncGet税込額(.decUKIN - .decURKIN, gint端数処理, .intBUMON, intDDate)
+                            .decURKINS = .decUKINS - dec税込値引額
                         End If
                     End If
                 Case 1 '外税
@@ -152,8 +152,8 @@ Partial Public Class frmH0501MH
                             '金額が同じなら、税抜額も同じ
                             .decURKIN = .decUKIN
                         Else
-                            dec税込額 = modMyTool.fncGet税抜額(.decUKINS - .decURKINS, gint端数処理, .intBUMON, intDDate)
-                            .decURKIN = .decUKIN - dec税込額
+                            dec税抜値引額 = modMyTool.fncGet税抜額(.decUKINS - .decURKINS, gint端数処理, .intBUMON, intDDate)
+                            .decURKIN = .decUKIN - dec税抜値引額
                         End If
 
                     End If
@@ -220,10 +220,7 @@ Partial Public Class frmH0501MH
     End Sub
 
     Private Sub subDisp_MrsGrid(ByVal udtkey As clsURTZ.ClsURTZ.Data_Key, ByVal intReadMax As Integer)
-        Dim strWork As String = ""
         Dim decWari As Decimal
-        Dim lngJANcd As Long
-        Dim blnGet商品 As Boolean
         Dim intRow As Integer
         Dim blnGet部門 As Boolean
         Dim decNebiki As Decimal
@@ -342,7 +339,7 @@ Partial Public Class frmH0501MH
                     ' Adding 0.9 before Int rounds the rate up unless the fraction is 0.1 or
                     ' less. For example, 150/1000 gives 15.9 and shows 15, 155/1000 gives 16.4
                     ' and shows 16, and 150.5/1000 gives 15.95 and shows 15.
-                    decWari = CDec(decNebiki * 100 / decUkei) + 0.9D
+                    decWari = decNebiki * 100 / decUkei + 0.9D
                 End If
                 mrsMeisai(intRow, "WARIBIKI").Value = Int(decWari)
 
@@ -369,8 +366,6 @@ Partial Public Class frmH0501MH
     End Sub
 
     Private Sub sub表示HeddaKey(ByVal udtKey As clsURTZ.ClsURTZ.Data_Key, ByVal udtT As clsURTZ.ClsURTZ.Data_T)
-        Dim strWork As String = ""
-        Dim strWork2 As String = ""
         Dim blnGet顧客 As Boolean = True
 
         With Me
@@ -411,7 +406,6 @@ Partial Public Class frmH0501MH
     Private Sub subTotal_Mrs()
         Dim decKSU_Mrs As Decimal = 0
         Dim decURkei As Decimal
-        Dim decUkei As Decimal
         Dim decNebik As Decimal
         Dim dec内税額 As Decimal = 0
         Dim dec外税額 As Decimal = 0
@@ -419,18 +413,13 @@ Partial Public Class frmH0501MH
         Dim dec内値額 As Decimal = 0
         Dim dec外値額 As Decimal = 0
         Dim dec非値額 As Decimal = 0
-        Dim dec外C値額 As Decimal = 0
-        Dim dec外CUR額 As Decimal = 0
-        Dim dec非C値額 As Decimal = 0
-        Dim dec非CUR額 As Decimal = 0
-        Dim dec税込Total As Decimal
         ' The field must hold a number once the commas are removed.
         Dim dec小計値引 As Decimal = Replace(txt小計値引.Text, ",", "")
         Dim dec税額 As Decimal = 0
         Dim intDDate As Integer = modMyTool.fncCheck_CInt(txtDDate.Text)
 
-        For intLine As Integer = 0 To mrsMeisai.RowCount - 2
-            With gudtMeisai(intLine + 1)
+        For intMRow As Integer = 0 To mrsMeisai.RowCount - 2
+            With gudtMeisai(intMRow + 1)
                 ' Rows marked for deletion are left out of every total, including quantity.
                 If .intchkDelete = 0 Then '行削除チェックあり行以外
                     '個数
@@ -487,24 +476,18 @@ Partial Public Class frmH0501MH
     Public Function fncMake売上Data() As Integer
         Dim intReturn As Integer = 0
         Dim ln_end As Integer
-        Dim lngR As Integer = 0
+        Dim intLine As Integer = 0
         Dim i As Integer
         Dim lstBUR As New List(Of clsURTZ.ClsURTZ.Data_M)
-        Dim lstBUT As New List(Of clsURTZ.ClsURTZ.Data_T)
         Dim dec小計値引 As Decimal
-        Dim dec入力値引 As Decimal
-        Dim dec消費税 As Decimal
-        Dim dec外売り上げ As Decimal
+        Dim dec売上額計 As Decimal
         Dim dec売上累計, dec按分累計, dec按分額 As Decimal
-        Dim strHINBAN As String
         ' Byte limit applied to the color and size names below.
         Dim intCheckTANNO As Integer = 10
         Dim strWork As String
 
         dec小計値引 = modMyTool.fncCheck_CInt(txt小計値引.Text)
-        dec入力値引 = modMyTool.fncCheck_CInt(lblTURkei.Text)
-        dec消費税 = 0
-        dec外売り上げ = 0
+        dec売上額計 = modMyTool.fncCheck_CInt(lblTURkei.Text)
 
         With gobjURTZ
             .mudtKey.intS_DATE = modMyTool.fncCheck_CInt(txtDDate.Text)
@@ -529,44 +512,44 @@ Partial Public Class frmH0501MH
         ln_end = mrsMeisai.RowCount - 2
 
         For i = 0 To ln_end
-            lngR = i + 1
+            intLine = i + 1
 
             ' New slips stamp every row with the current time as HHmmss, so 14:05:09 becomes
             ' 140509. On correction, rows without a time take row 1's time.
             If genmMode = 処理Mode.新規 Then
-                gudtMeisai(lngR).intUTIME = CInt(Format(Now(), "HHmmss"))       'ワークタイムセット
+                gudtMeisai(intLine).intUTIME = CInt(Format(Now(), "HHmmss"))       'ワークタイムセット
             Else
-                If gudtMeisai(lngR).intUTIME = 0 Then
-                    gudtMeisai(lngR).intUTIME = gudtMeisai(1).intUTIME    'ワークタイムセット
+                If gudtMeisai(intLine).intUTIME = 0 Then
+                    gudtMeisai(intLine).intUTIME = gudtMeisai(1).intUTIME    'ワークタイムセット
                 End If
             End If
 
             '値引きがある場合 前作の値引き区分＝１
-            If gudtMeisai(lngR).decNEBKS <> 0 Then
+            If gudtMeisai(intLine).decNEBKS <> 0 Then
                 ' The flag is only ever set here, never cleared.
-                gudtMeisai(lngR).intNKUBN = 1
+                gudtMeisai(intLine).intNKUBN = 1
             End If
-            gudtMeisai(lngR).intKYKSO = modMyTool.fncCheck_CInt(txt客層.Text)
-            gudtMeisai(lngR).lngTANTO = modMyTool.fncCheck_CLng(txtTanto.Text)
+            gudtMeisai(intLine).intKYKSO = modMyTool.fncCheck_CInt(txt客層.Text)
+            gudtMeisai(intLine).lngTANTO = modMyTool.fncCheck_CLng(txtTanto.Text)
             '小計値引を売上額の累計比で按分 (端数は累計で吸収)
             '読込んだ伝票の行は前回の按分額を戻してから按分する
-            If gudtMeisai(lngR).decSKEIANBN <> 0 Then
-                Call subReSetMeisai(gudtMeisai(lngR), -gudtMeisai(lngR).decSKEIANBN)
-                gudtMeisai(lngR).decSKEIANBN = 0
+            If gudtMeisai(intLine).decSKEIANBN <> 0 Then
+                Call subReSetMeisai(gudtMeisai(intLine), -gudtMeisai(intLine).decSKEIANBN)
+                gudtMeisai(intLine).decSKEIANBN = 0
             End If
-            If gudtMeisai(lngR).intchkDelete = 0 AndAlso dec入力値引 <> 0 Then
-                dec売上累計 += If(gudtMeisai(lngR).intTAXKUBN = 0, gudtMeisai(lngR).decURKEN, gudtMeisai(lngR).decURKES)
-                dec按分額 = Int(dec小計値引 * dec売上累計 / dec入力値引) - dec按分累計
+            If gudtMeisai(intLine).intchkDelete = 0 AndAlso dec売上額計 <> 0 Then
+                dec売上累計 += If(gudtMeisai(intLine).intTAXKUBN = 0, gudtMeisai(intLine).decURKEN, gudtMeisai(intLine).decURKES)
+                dec按分額 = Int(dec小計値引 * dec売上累計 / dec売上額計) - dec按分累計
                 dec按分累計 += dec按分額
-                Call subReSetMeisai(gudtMeisai(lngR), dec按分額)
+                Call subReSetMeisai(gudtMeisai(intLine), dec按分額)
             End If
             '■バラデータ生成
-            If gudtMeisai(lngR).intMKUBN = 1 AndAlso _
-                    gudtMeisai(lngR).intchkDelete = 0 AndAlso _
-                    gudtMeisai(lngR).decKOSU <> 0 Then
+            If gudtMeisai(intLine).intMKUBN = 1 AndAlso _
+                    gudtMeisai(intLine).intchkDelete = 0 AndAlso _
+                    gudtMeisai(intLine).decKOSU <> 0 Then
                 ' Only rows with MKUBN 1, not marked for deletion and with a nonzero quantity
                 ' produce detail records.
-                intReturn = fncAdd売上バラ(gudtMeisai(lngR), lstBUR)
+                intReturn = fncAdd売上バラ(gudtMeisai(intLine), lstBUR)
                 ' A negative result stops the loop, so later rows are not stamped or trimmed.
                 ' The negative value is still returned after the arrays are built.
                 If intReturn < 0 Then '除外データあり
@@ -576,11 +559,11 @@ Partial Public Class frmH0501MH
 
             '色名、サイズ名は短縮して表示するのでCtrl＋ｋしたら得意先マスタの色名、サイズ名が反映されるがOKとする。
 
-            strWork = gudtMeisai(lngR).strCOLONAME
+            strWork = gudtMeisai(intLine).strCOLONAME
             ' The trim is by byte size, so multibyte names keep fewer characters.
-            gudtMeisai(lngR).strCOLONAME = modMyTool.fncTrimByteSize(strWork, intCheckTANNO)
-            strWork = gudtMeisai(lngR).strSIZENAME
-            gudtMeisai(lngR).strSIZENAME = modMyTool.fncTrimByteSize(strWork, intCheckTANNO)
+            gudtMeisai(intLine).strCOLONAME = modMyTool.fncTrimByteSize(strWork, intCheckTANNO)
+            strWork = gudtMeisai(intLine).strSIZENAME
+            gudtMeisai(intLine).strSIZENAME = modMyTool.fncTrimByteSize(strWork, intCheckTANNO)
         Next
 
         '----------------------------------------------------------------

@@ -8,7 +8,6 @@ Partial Public Class frmH0501MH
     Inherits System.Windows.Forms.Form
 
     Private Sub EditingControl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        Dim cellFrom As CellPosition
         Dim cellTo As CellPosition
         If mrsMeisai.CurrentRow Is Nothing Then Exit Sub
         Select Case e.KeyCode
@@ -64,15 +63,15 @@ Partial Public Class frmH0501MH
         Dim intMRow As Integer
         Dim intRet As Integer = -1
         Dim intCode As Integer
-        Dim strNextFocus As String
+        Dim strCellName As String
 
         ' Exit Function here returns the Integer default of 0.
         If mrsMeisai.RowCount <= 0 Then Exit Function
 
         intMRow = Me.mrsMeisai.CurrentRow.Index
-        strNextFocus = Me.mrsMeisai.CurrentCell.Name
+        strCellName = Me.mrsMeisai.CurrentCell.Name
         '//JANコードのキー項目ならマスタを呼込後セット
-        If strNextFocus = "JAN" Then
+        If strCellName = "JAN" Then
             With gFrmSyohn_Get
                 .mintInKaisya = gintIni会社
                 .mintInTenpo = fncCheck_CInt(Me.txtTenpo.Text)
@@ -100,7 +99,7 @@ Partial Public Class frmH0501MH
             ' This path returns 0 whether or not a product was picked in the dialog.
             fncShowMaster = 0
             Exit Function
-        ElseIf strNextFocus = "ITEM" Then
+        ElseIf strCellName = "ITEM" Then
             '//部門コードがTRUEの時は数値項目としてコードをセットする
             If gblnBumonIsCode = True Then
                 Dim intFindType As Integer = 5
@@ -124,13 +123,13 @@ Partial Public Class frmH0501MH
 
     Private Sub mrsMeisai_CellValidating(ByVal sender As Object, ByVal e As GrapeCity.Win.MultiRow.CellValidatingEventArgs) Handles mrsMeisai.CellValidating
         Dim intMRow As Integer
-        Dim intCellName As Integer
+        Dim intRet As Integer
 
         intMRow = Me.mrsMeisai.CurrentRow.Index
-        intCellName = Me.fncCheckSet_MrsValue(sender, e)
+        intRet = Me.fncCheckSet_MrsValue(sender, e)
         ' EndEdit commits the cell before the row is redisplayed and the totals are
         ' recalculated from the array.
-        If intCellName = 0 Then
+        If intRet = 0 Then
             '//正常な場合
             Me.mrsMeisai.EndEdit()
             Call Me.subDisp_MeisaiArray(intMRow)
@@ -149,20 +148,13 @@ Partial Public Class frmH0501MH
     '2012/09/11
     Private Function fncCheckSet_MrsValue(ByVal sender As Object, ByVal e As GrapeCity.Win.MultiRow.CellValidatingEventArgs) As Integer
         Dim intMRow As Integer
-        Dim decID As Decimal
+        Dim decKOSU As Decimal
         Dim decHKIN As Decimal
         Dim decURKIN As Decimal
-        Dim strName As String
         Dim strMsg As String
         Dim strFORMAT As String
-        Dim decWARIBIKI As Decimal
         Dim decHKIN2 As Decimal
         Dim decWARI As Decimal
-        Dim decUKEI As Decimal
-        Dim decURKEI As Decimal
-        Dim decTmp As Decimal
-        Dim decZeigaku As Decimal
-        Dim decZeikomi As Decimal
 
         intMRow = Me.mrsMeisai.CurrentRow.Index
 
@@ -256,13 +248,13 @@ Partial Public Class frmH0501MH
                     End If
                 End If
             Case "KOSU"
-                decID = Val(strFORMAT)
+                decKOSU = Val(strFORMAT)
                 ' Val turns an empty cell into 0. A zero quantity is refused on every row
                 ' except the trailing blank one.
-                If decID = 0 And intMRow < Me.mrsMeisai.RowCount - 1 Then
+                If decKOSU = 0 And intMRow < Me.mrsMeisai.RowCount - 1 Then
                     Return -1
                 Else
-                    Call Me.subSet_CellKOSU(intMRow, decID)
+                    Call Me.subSet_CellKOSU(intMRow, decKOSU)
                 End If
             Case "HKIN"
                 decHKIN = Val(strFORMAT)
@@ -354,7 +346,6 @@ Partial Public Class frmH0501MH
     ''' <param name="lngJAN">新しいJANコード</param>
     ''' <returns>エラーメッセージ（正常時は空文字）</returns>
     Private Function fncCell_JAN(ByVal intMRow As Integer, ByVal lngJAN As Long) As String
-        Dim stDate As Integer
 
         ReDim gobjSYOHN.mudtSYOHN(0)
         With gobjSYOHN.mudtSYOHN(0)
@@ -413,8 +404,8 @@ Partial Public Class frmH0501MH
         Dim decWARI As Decimal
         Dim decHENKOU As Decimal
         Dim decTmp As Decimal
-        Dim decZeigaku As Decimal
-        Dim decZeikomi As Decimal
+        Dim dec税込額 As Decimal
+        Dim dec税抜額 As Decimal
 
         ' The discount rate and quantity are read from the grid cells, not from parameters.
         ' Callers must write WARIBIKI and KOSU before calling, which is why fncCell_JAN sets
@@ -427,19 +418,19 @@ Partial Public Class frmH0501MH
             ' 157, giving 893. A zero discount keeps the master's other price as is instead of
             ' recomputing it through rounding.
             decTmp = Int(udtSYOHN.mdecUKIN * decWARI / 100)
-            decZeikomi = udtSYOHN.mdecUKIN - decTmp
+            dec税抜額 = udtSYOHN.mdecUKIN - decTmp
             If decTmp = 0 Then
-                decZeigaku = udtSYOHN.mdecUKINS
+                dec税込額 = udtSYOHN.mdecUKINS
             Else
-                decZeigaku = fncGet税込額(decZeikomi, gint端数処理, udtSYOHN.mintBUMON, intDDate)
+                dec税込額 = fncGet税込額(dec税抜額, gint端数処理, udtSYOHN.mintBUMON, intDDate)
             End If
         Else
             decTmp = Int(udtSYOHN.mdecUKINS * decWARI / 100)
-            decZeigaku = udtSYOHN.mdecUKINS - decTmp
+            dec税込額 = udtSYOHN.mdecUKINS - decTmp
             If decTmp = 0 Then
-                decZeikomi = udtSYOHN.mdecUKIN
+                dec税抜額 = udtSYOHN.mdecUKIN
             Else
-                decZeikomi = fncGet税抜額(decZeigaku, gint端数処理, udtSYOHN.mintBUMON, intDDate)
+                dec税抜額 = fncGet税抜額(dec税込額, gint端数処理, udtSYOHN.mintBUMON, intDDate)
             End If
         End If
         'END SEGL-4794
@@ -459,7 +450,7 @@ Partial Public Class frmH0501MH
                 .intMIX = 0
                 .intTOKUBAI = 0
                 .intNKUBN = 0
-                .intKYKSO1 = 0.0
+                .intKYKSO1 = 0
                 .intZKOSIN = 0
                 .lngJan_Old = 0
                 .decZKOSU_Old = 0
@@ -474,8 +465,8 @@ Partial Public Class frmH0501MH
             .decDKINS = udtSYOHN.mdecDKINS
             .decUKIN = udtSYOHN.mdecUKIN
             .decUKINS = udtSYOHN.mdecUKINS
-            .decURKIN = decZeikomi
-            .decURKINS = decZeigaku
+            .decURKIN = dec税抜額
+            .decURKINS = dec税込額
             ' Every total is unit × quantity, and the markdown is the list total minus the
             ' sale total. UKIN 1,000, URKIN 800 and quantity 3 give UKEI 3,000, URKEN 2,400
             ' and NEBK 600.
@@ -596,8 +587,6 @@ Partial Public Class frmH0501MH
     '2012/09/11
     Private Sub subSet_CellKOSU(ByVal intMRow As Integer, ByVal decKOSU As Decimal)
         Dim intLINE As Integer
-        Dim strNextFocus As String
-        Dim strName As String
 
         intLINE = intMRow + 1
 

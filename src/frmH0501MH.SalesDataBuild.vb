@@ -19,9 +19,7 @@ Partial Public Class frmH0501MH
         Dim i As Integer
         Dim Meisai As clsURTZ.ClsURTZ.Data_M = Nothing
         Dim intDt As Integer
-        Dim decZeiRate As Integer
         i = 0
-        decZeiRate = 0
         intDt = fncCheck_CInt(txtDDate.Text)
 
         With gobjSETMF
@@ -191,7 +189,7 @@ Partial Public Class frmH0501MH
                     .decNEBKS = 0
 
                     '客層
-                    .intKYKSO = CInt(fncCheck_CInt(txt客層.Text))
+                    .intKYKSO = fncCheck_CInt(txt客層.Text)
                     .intKYKSO1 = 0
 
                     '登録時間
@@ -241,20 +239,20 @@ Partial Public Class frmH0501MH
         Dim i As Integer = 0
         Dim decURKEN0 As Decimal = 0
         Dim decURKES1 As Decimal = 0
-        Dim decTaxRate1 As Decimal = 0
+        Dim decTax1 As Decimal = 0
         Dim decURKES2 As Decimal = 0
         Dim dec値引き消費税額 As Decimal = 0
-        Dim decTaxRate As Decimal = 0
+        Dim dec印刷マーク As Decimal = 0
         Dim intDt As Integer
 
         intDt = fncCheck_CInt(txtDDate.Text)
 
-        ' decTaxRate stays 0 unless printing is offered and chosen with a print mode below 10. It
+        ' dec印刷マーク stays 0 unless printing is offered and chosen with a print mode below 10. It
         ' is then +1 for the first sales category and -1 for the others, and ends up in DecDATA13.
         If grpPrint.Visible And (chkPrint.Checked Or chkReceipt.Checked) And gintPrintMode < 10 Then
 
             '値引額の符号が逆転
-            decTaxRate = CDec(IIf(cboKUBUN.SelectedIndex = 0, 1, -1))
+            dec印刷マーク = CDec(IIf(cboKUBUN.SelectedIndex = 0, 1, -1))
         End If
         ' Every grid row except the last is read. Grid row i is held in gudtMeisai(i + 1).
         For i = 0 To mrsMeisai.RowCount - 2
@@ -269,7 +267,7 @@ Partial Public Class frmH0501MH
 
                         Case 1
                             decURKES1 += .decURKES
-                            decTaxRate1 += .decURKES - .decURKEN
+                            decTax1 += .decURKES - .decURKEN
 
                         Case 2
                             decURKES2 += .decURKES
@@ -295,7 +293,7 @@ Partial Public Class frmH0501MH
             .intGYO = 1
 
             .lngTANTO = fncCheck_CLng(txtTanto.Text)
-            .intKYKSO = CInt(fncCheck_CInt(txt客層.Text))
+            .intKYKSO = fncCheck_CInt(txt客層.Text)
             .intUTIME = CInt(Format(Now, "HHmmss"))
 
             .intDKUBN = 0
@@ -321,9 +319,9 @@ Partial Public Class frmH0501MH
             .DecDATA8 = decURKES1
             .DecDATA9 = decURKES2
             .DecDATA10 = dec値引き消費税額
-            .DecDATA11 = decTaxRate1
+            .DecDATA11 = decTax1
             .DecDATA12 = 0
-            .DecDATA13 = decTaxRate
+            .DecDATA13 = dec印刷マーク
 
             .strMEMO1 = txtBiko.Text
             .strMEMO2 = " "
@@ -594,36 +592,36 @@ Partial Public Class frmH0501MH
     Private Sub ReSetBara()
         Dim decKEIKIN As Decimal
         Dim decKEIS As Decimal
-        Dim decNEBK As Decimal = 0
-        Dim decNEBKS As Decimal = 0
+        Dim decBaraURKEN As Decimal = 0
+        Dim decBaraURKES As Decimal = 0
         Dim decNEBK1 As Decimal = 0
         Dim decNEBKS1 As Decimal = 0
         Dim decTanpin1 As Decimal = 0
         Dim IDX As Integer = 0
         Dim tudtM As clsURTZ.ClsURTZ.Data_M
 
-        For ii2 As Integer = 0 To mrsMeisai.RowCount - 2
-            Dim idx2 As Integer = ii2 + 1
-            With gudtMeisai(idx2)
+        For intMRow As Integer = 0 To mrsMeisai.RowCount - 2
+            Dim intLine As Integer = intMRow + 1
+            With gudtMeisai(intLine)
                 ' Only live set parent lines with a nonzero quantity are spread. When the
                 ' component totals already match the parent, the line is skipped.
                 If .intMKUBN = 1 AndAlso .intchkDelete = 0 AndAlso Not 0 = .decKOSU Then
 
-                    decNEBK = 0
-                    decNEBKS = 0
+                    decBaraURKEN = 0
+                    decBaraURKES = 0
 
-                    For idx1 As Integer = 0 To gobjURTZ.mudtMB.Length - 1
-                        If .intLine = gobjURTZ.mudtMB(idx1).intLine Then
-                            decNEBK += gobjURTZ.mudtMB(idx1).decURKEN
-                            decNEBKS += gobjURTZ.mudtMB(idx1).decURKES
+                    For j As Integer = 0 To gobjURTZ.mudtMB.Length - 1
+                        If .intLine = gobjURTZ.mudtMB(j).intLine Then
+                            decBaraURKEN += gobjURTZ.mudtMB(j).decURKEN
+                            decBaraURKES += gobjURTZ.mudtMB(j).decURKES
                         End If
                     Next
 
                     ' A positive difference means the component lines total more than the set
                     ' parent's sale amount. The difference becomes a discount spread over the
                     ' components of the same intLine.
-                    decKEIKIN = decNEBK - .decURKEN
-                    decKEIS = decNEBKS - .decURKES
+                    decKEIKIN = decBaraURKEN - .decURKEN
+                    decKEIS = decBaraURKES - .decURKES
 
                     If 0 = decKEIKIN And 0 = decKEIS Then
                         Continue For
@@ -635,33 +633,33 @@ Partial Public Class frmH0501MH
                     ' IDX starts at 0 (no component). It moves to the first component and then to
                     ' the one with the largest tax-included amount, which absorbs the rounding
                     ' remainder.
-                    IDX = Nothing
+                    IDX = 0
 
-                    For idx5 As Integer = 1 To gobjURTZ.mudtMB.Length - 1
-                        If .intLine = gobjURTZ.mudtMB(idx5).intLine Then
-                            tudtM = gobjURTZ.mudtMB(idx5)
-                            If Not (0 = decKEIKIN) AndAlso Not (0 = decNEBK) Then
+                    For k As Integer = 1 To gobjURTZ.mudtMB.Length - 1
+                        If .intLine = gobjURTZ.mudtMB(k).intLine Then
+                            tudtM = gobjURTZ.mudtMB(k)
+                            If Not (0 = decKEIKIN) AndAlso Not (0 = decBaraURKEN) Then
                                 '値引額按分
-                                tudtM.decNEBK = Int(decKEIKIN * tudtM.decURKEN / decNEBK)
+                                tudtM.decNEBK = Int(decKEIKIN * tudtM.decURKEN / decBaraURKEN)
                                 tudtM.decURKEN -= tudtM.decNEBK
                                 tudtM.intNKUBN = 1
                                 decNEBK1 += tudtM.decNEBK
                             End If
 
-                            If Not (0 = decKEIS) AndAlso Not (0 = decNEBKS) Then
+                            If Not (0 = decKEIS) AndAlso Not (0 = decBaraURKES) Then
                                 '値引額按分
-                                tudtM.decNEBKS = Int(decKEIS * tudtM.decURKES / decNEBKS)
+                                tudtM.decNEBKS = Int(decKEIS * tudtM.decURKES / decBaraURKES)
                                 tudtM.decURKES -= tudtM.decNEBKS
                                 tudtM.intNKUBN = 1
                                 decNEBKS1 += tudtM.decNEBKS
                             End If
 
-                            gobjURTZ.mudtMB(idx5) = tudtM
+                            gobjURTZ.mudtMB(k) = tudtM
 
                             '最高額位置検索
                             If IDX = 0 OrElse decTanpin1 < tudtM.decURKES Then
                                 decTanpin1 = tudtM.decURKES
-                                IDX = idx5
+                                IDX = k
                             End If
                         End If
                     Next

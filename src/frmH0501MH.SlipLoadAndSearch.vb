@@ -29,8 +29,8 @@ Partial Public Class frmH0501MH
     ''' price is 1188.
     ''' </summary>
     Private Sub subSetDKIN2(ByVal intIndex As Integer)
-        Dim cur売上売価 As Decimal
-        Dim cur売上売価S As Decimal
+        Dim curBUDUMI_PKIN As Decimal
+        Dim curBUDUMI_KIN As Decimal
         Dim cur原価 As Decimal
 
         Dim cur売価 As Decimal
@@ -40,12 +40,12 @@ Partial Public Class frmH0501MH
         Dim int日付 As Integer
 
         int部門 = gudtMeisai(intIndex).intBUMON
-        cur売上売価 = gudtMeisai(intIndex).decBUDUMI_PKIN
-        cur売上売価S = gudtMeisai(intIndex).decBUDUMI_KIN
+        curBUDUMI_PKIN = gudtMeisai(intIndex).decBUDUMI_PKIN
+        curBUDUMI_KIN = gudtMeisai(intIndex).decBUDUMI_KIN
         cur原価 = gudtMeisai(intIndex).decSDKIN
 
-        cur売価 = Val("0")
-        cur売価S = Val("0")
+        cur売価 = 0
+        cur売価S = 0
         int日付 = fncCheck_CInt(txtDDate.Text)
 
         ' A zero cost gives a zero price even when the allowance amounts are not zero.
@@ -58,15 +58,15 @@ Partial Public Class frmH0501MH
             ' tax on top of the price. Any other value leaves both prices at 0.
             Select Case gobjBumon.mudtBUMON(0).mintURITAX
                 Case 0 ' 内税
-                    cur売価 = Truncate(cur原価 + cur売上売価 + cur売上売価S, 0)
+                    cur売価 = Truncate(cur原価 + curBUDUMI_PKIN + curBUDUMI_KIN, 0)
                     cur売価S = fncGet税込額2(cur売価, int部門, int日付)
 
                 Case 1 ' 外税
-                    cur売価 = Truncate(cur原価 + cur売上売価 + cur売上売価S, 0)
+                    cur売価 = Truncate(cur原価 + curBUDUMI_PKIN + curBUDUMI_KIN, 0)
                     cur売価S = fncGet税込額2(cur売価, int部門, int日付)
 
                 Case 2 ' 非課税
-                    cur売価 = Truncate(cur原価 + cur売上売価 + cur売上売価S, 0)
+                    cur売価 = Truncate(cur原価 + curBUDUMI_PKIN + curBUDUMI_KIN, 0)
                     cur売価S = cur売価
             End Select
         End If
@@ -93,15 +93,12 @@ Partial Public Class frmH0501MH
         Dim cur原価 As Decimal
         Dim cur原価S As Decimal
 
-        Dim cur売上売価 As Decimal
-        Dim cur売上売価S As Decimal
-
         Dim int部門 As Integer
         Dim int日付 As Integer
 
         int部門 = gudtMeisai(intIndex).intBUMON
-        cur原価 = Val("0")
-        cur原価S = Val("0")
+        cur原価 = 0
+        cur原価S = 0
         int日付 = fncCheck_CInt(txtDDate.Text)
 
         '部門マスタにて売上率を読む
@@ -237,9 +234,6 @@ Partial Public Class frmH0501MH
     ''' <history>2020/02/20　枚数表示対応</history>
     Private Sub sub表示_1伝票()
         Dim intIndex As Integer
-        Dim strSql As String
-
-        strSql = ""
 
         '金額を表示する行数を作成
         gintReadMax = gobjURTZ.mintM_Raed_Max       '読込最大行数
@@ -303,7 +297,7 @@ Partial Public Class frmH0501MH
         ElseIf genmMode = 処理Mode.削除 Then
             CntFP.mcntFPstrMsg = " F12実行で、この伝票を削除します。"
             CntFP.cntsubFP_Disp(5)
-            CntFP.cntsubFP_Focus(12)
+            CntFP.cntsubFP_Focus(F実行)
         End If
     End Sub
 
@@ -360,7 +354,6 @@ Partial Public Class frmH0501MH
 
         Dim lngIn_Code As Long     'サーチより取得したマスターコード
         Dim strIn_NM As String      'サーチより取得したマスター名称
-        Dim intBtn As Integer
 
         ' -1 is returned when the lookup is cancelled.
         lngIn_Code = -1
@@ -569,7 +562,7 @@ Partial Public Class frmH0501MH
         End Select
     End Sub
 
-    Private Sub ChageRowColor(intMRow As Integer, rowColor As Color)
+    Private Sub ChangeRowColor(intMRow As Integer, rowColor As Color)
         For Each cll As Cell In mrsMeisai.Rows(intMRow).Cells
             cll.Style.GradientStyle = GradientStyle.Horizontal
             cll.Style.BackColor = rowColor

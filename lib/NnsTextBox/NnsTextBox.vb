@@ -60,7 +60,7 @@ Public Class NnsTextBox
 
     Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
         Dim c As Char = e.KeyChar
-        If c = ChrW(13) Then
+        If c = ControlChars.Cr Then
             e.Handled = True
         ElseIf Not Char.IsControl(c) Then
             e.Handled = Not fncCharOK(c) OrElse

@@ -24,8 +24,7 @@ Public Class mclsKMFSUB
         If intMode = 2 Then decNew = 0
 
         Try
-            Dim cnn As OracleConnection = mobjcommDB.mcnnMate
-            Using cmd As New OracleCommand("UPDATE KMFSUB SET VALUE1 = VALUE1 + :ADDKOSU, UPDDATE = TO_CHAR(SYSDATE, 'YYYYMMDD') WHERE KAISYA = :KAISYA AND CCD = :CCD", cnn)
+            Using cmd As New OracleCommand("UPDATE KMFSUB SET VALUE1 = VALUE1 + :ADDKOSU, UPDDATE = TO_CHAR(SYSDATE, 'YYYYMMDD') WHERE KAISYA = :KAISYA AND CCD = :CCD", mobjcommDB.mcnnMate)
                 cmd.Parameters.Add("ADDKOSU", decNew - decOld)
                 cmd.Parameters.Add("KAISYA", objURTZ.mudtKey.intKAISYA)
                 cmd.Parameters.Add("CCD", objURTZ.mudtKey.lngCCD)

@@ -45,11 +45,11 @@ Namespace Client
         ' :NAME -> @NAME, outside quoted text.
         Private Function fncBinds(ByVal strSQL As String) As String
             Dim sb As New StringBuilder(strSQL)
-            Dim chrQuote As Char = ChrW(0)
+            Dim chrQuote As Char = ControlChars.NullChar
             For i = 0 To sb.Length - 2
                 Dim c = sb(i)
-                If chrQuote <> ChrW(0) Then
-                    If c = chrQuote Then chrQuote = ChrW(0)
+                If chrQuote <> ControlChars.NullChar Then
+                    If c = chrQuote Then chrQuote = ControlChars.NullChar
                 ElseIf c = "'"c OrElse c = """"c Then
                     chrQuote = c
                 ElseIf c = ":"c AndAlso (Char.IsLetter(sb(i + 1)) OrElse sb(i + 1) = "_"c) Then

@@ -6,7 +6,7 @@ Imports H0501MH.modH0501MH
 Public Class JobTests
 
     <Fact>
-    Public Sub Job01_StartShowsTheHeaderAndConfirmsTheStaff()
+    Public Sub StartShowsTheHeaderAndConfirmsTheStaff()
         Dim f = MainScreen.Screen()
         Assert.True(f.Visible)
         Assert.Equal("売上伝票 入力", f.CntHP.mcntHP_NAME(0))
@@ -28,7 +28,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job02_BlankSlipNumberTakesTheNextNumberAndOpensTheLines()
+    Public Sub BlankSlipNumberTakesTheNextNumberAndOpensTheLines()
         Dim f = NewHeader()
         Assert.Equal("鈴木 一郎", f.lbl顧客NM.Text)
         Assert.Equal("999", f.txtRegi.Text)
@@ -41,7 +41,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job02_HeaderChecksRefuseMissingAndDuplicateKeys()
+    Public Sub HeaderChecksRefuseMissingAndDuplicateKeys()
         Dim f = MainScreen.NewSlip()
         MainScreen.EnterSlipNumber(f, "")
         Assert.Contains("確認|得意先の入力がありません", Ui.Log)
@@ -65,7 +65,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job03_ProductCodeFillsTheLineAndQuantityRecomputesTheTotals()
+    Public Sub ProductCodeFillsTheLineAndQuantityRecomputesTheTotals()
         Dim f = MainScreen.NewSlipWithNumber()
         MainScreen.AddLine(f, "4900000000016", "2")
         Assert.Equal("シャツ", f.mrsMeisai(0, "JAN_NM").Value)
@@ -78,7 +78,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job04_F12RegistersTheSlipWithItsLinesAndTotals()
+    Public Sub F12RegistersTheSlipWithItsLinesAndTotals()
         Dim f = MainScreen.NewSlipWithNumber()
         Dim denp = CInt(f.txtDenp.Text)
         MainScreen.AddLine(f, "4900000000016", "2")
@@ -92,7 +92,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job05_F5PaysByCreditAndRegistersTheSlipWithItsPaymentRow()
+    Public Sub F5PaysByCreditAndRegistersTheSlipWithItsPaymentRow()
         Dim f = MainScreen.NewSlipWithNumber()
         Dim denp = CInt(f.txtDenp.Text)
         MainScreen.AddLine(f, "4900000000016", "1")
@@ -148,7 +148,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job08_F9ShowsTheMarkedSlipsAndPrintsThemToPdf()
+    Public Sub F9ShowsTheMarkedSlipsAndPrintsThemToPdf()
         Dim pdfDir = Ui.RunPrinter()
         Dim denp = MarkedSlip()
         ' Another company's line under the same slip keys is not printed with it.
@@ -182,7 +182,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job04_InPrintModeElevenF12PrintsTheSlipAtOnce()
+    Public Sub InPrintModeElevenF12PrintsTheSlipAtOnce()
         Dim pdfDir = Ui.RunPrinter()
         Dim f = MainScreen.NewSlipWithNumber()
         Dim denp = CInt(f.txtDenp.Text)
@@ -210,7 +210,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job09_ShiftF3ClearsThePrintMarks()
+    Public Sub ShiftF3ClearsThePrintMarks()
         Dim denp = MarkedSlip()
         Dim f = MainScreen.NewSlip()
         Ui.Press(f, Keys.F15)
@@ -230,7 +230,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job11_ShiftF1ChangesTheStaffAfterThePassword()
+    Public Sub ShiftF1ChangesTheStaffAfterThePassword()
         Dim f = MainScreen.NewSlip()
         Try
             ' A wrong password is refused and the search opens again; the right one is taken.
@@ -268,7 +268,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job12_ShiftF7ShowsTheSalesOfTheLastProductCode()
+    Public Sub ShiftF7ShowsTheSalesOfTheLastProductCode()
         Dim denp = RegisteredSlip()
         Dim f = MainScreen.NewSlipWithNumber()
         MainScreen.AddLine(f, "4900000000016", "1")
@@ -280,7 +280,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job13_ShiftF8ShowsTheSlipsOfTheCustomer()
+    Public Sub ShiftF8ShowsTheSlipsOfTheCustomer()
         Dim denp = RegisteredSlip()
         Dim f = MainScreen.NewSlip()
         MainScreen.Type(f.txt顧客, "1001")
@@ -291,7 +291,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job14_F3ClearsTheSlipAndF1ClosesAndSavesTheStaff()
+    Public Sub F3ClearsTheSlipAndF1ClosesAndSavesTheStaff()
         Dim f = MainScreen.NewSlipWithNumber()
         MainScreen.AddLine(f, "4900000000016", "2")
         Ui.Press(f, Keys.F3)
@@ -315,7 +315,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_F7LoadsASlipAndF12UpdatesIt()
+    Public Sub F7LoadsASlipAndF12UpdatesIt()
         Dim denp = RegisteredSlip()
         Dim f = LoadSlip(Keys.F7, denp)
         Assert.Equal(modH0501MH.処理Mode.変更, genmMode)
@@ -330,7 +330,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07_F8LoadsASlipFoundByF11AndF12DeletesIt()
+    Public Sub F8LoadsASlipFoundByF11AndF12DeletesIt()
         Dim denp = RegisteredSlip()
         Dim f = MainScreen.Screen()
         Ui.Press(f, Keys.F8)

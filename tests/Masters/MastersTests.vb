@@ -8,7 +8,7 @@ Namespace Masters
     Public Class MastersTests
         Implements IDisposable
 
-        Private Const K As Integer = 905
+        Private Const cKaisya As Integer = 905
         Private mobj As clsCommDB.mclsCommDB
 
         ' A slip as clsKMFSUB reads it (late bound): key, totals rows, lines with their quantity as loaded.
@@ -48,7 +48,7 @@ Namespace Masters
 
         Private Sub subClear()
             For Each strTable In {"TANTO", "BUMON", "TAXMF", "SYOHN", "SETMF", "KMF", "KMFSUB"}
-                subExec("DELETE FROM " & strTable & " WHERE KAISYA = " & K)
+                subExec("DELETE FROM " & strTable & " WHERE KAISYA = " & cKaisya)
             Next
         End Sub
 
@@ -73,7 +73,7 @@ Namespace Masters
             Dim objSyohn As New clsSYOHN.mclsSYOHN With {.mcnnMate = mobj.mcnnMate}
             Dim fnc = Function(intTenpo As Integer) As Boolean
                           objSyohn.sub商品_Clear_All()
-                          objSyohn.mudtSYOHN(0).mintKAISYA = K
+                          objSyohn.mudtSYOHN(0).mintKAISYA = cKaisya
                           objSyohn.mudtSYOHN(0).mintTENPO = intTenpo
                           objSyohn.mudtSYOHN(0).mlngCD = 4900000000016
                           Return objSyohn.fnc商品_get()
@@ -89,7 +89,7 @@ Namespace Masters
             Assert.True(fnc(5))
             Assert.Equal("全店", objSyohn.mudtSYOHN(0).mstrNM)
             Assert.Equal(900D, objSyohn.mudtSYOHN(0).mdecUKIN)
-            objSyohn.mintKaisya = K
+            objSyohn.mintKaisya = cKaisya
             objSyohn.mintTenpo = 7
             objSyohn.mlngCd = 4900000000016
             Assert.True(objSyohn.fncSyohn_Check())
@@ -100,7 +100,7 @@ Namespace Masters
             subExec("INSERT INTO SETMF (KAISYA, TENPO, CD, GYO, JAN, KOSU, UKIN, UKINS) VALUES (905, 0, 4900000000054, 2, 4900000000023, 2, 450, 495)",
                     "INSERT INTO SETMF (KAISYA, TENPO, CD, GYO, JAN, KOSU, UKIN, UKINS) VALUES (905, 0, 4900000000054, 1, 4900000000016, 1, 900, 990)",
                     "INSERT INTO SETMF (KAISYA, TENPO, CD, GYO, JAN, KOSU, DELDATE) VALUES (905, 0, 4900000000054, 3, 4900000000030, 1, 20240101)")
-            Dim objSet As New clsSETMF.mclsSETMF With {.mcnnMate = mobj.mcnnMate, .mintKaisya = K, .mintTenpo = 0, .mlngCd = 4900000000054}
+            Dim objSet As New clsSETMF.mclsSETMF With {.mcnnMate = mobj.mcnnMate, .mintKaisya = cKaisya, .mintTenpo = 0, .mlngCd = 4900000000054}
 
             Assert.Equal(2, objSet.fncGetAll())
             Assert.Equal({1, 2}, {objSet.mudtSETMF(1).mintGYO, objSet.mudtSETMF(2).mintGYO})
@@ -118,7 +118,7 @@ Namespace Masters
             Dim strTmp As String = Path.Combine(Path.GetTempPath(), "KMF_" & Guid.NewGuid().ToString("N"))
             mobj.mstrPATH = strTmp
             mobj.Xml初期設定.XmlCSV_WRITE_PATH = "SEND"
-            Dim objKmf As New clsKMF.mclsKMF With {.mcnnMate = mobj.mcnnMate, .mobjcommDB = mobj, .mintKaisya = K}
+            Dim objKmf As New clsKMF.mclsKMF With {.mcnnMate = mobj.mcnnMate, .mobjcommDB = mobj, .mintKaisya = cKaisya}
             Try
                 Assert.True(objKmf.fncGetByCCD(5001))
                 objKmf.mbln有効(59) = True
@@ -147,7 +147,7 @@ Namespace Masters
         Public Sub KmfSub_Value1FollowsTheSlipByMode()
             Dim objSub As New clsKMFSUB.mclsKMFSUB With {.mobjcommDB = mobj}
             Dim objSlip As New FakeSlip
-            objSlip.mudtKey.intKAISYA = K
+            objSlip.mudtKey.intKAISYA = cKaisya
             objSlip.mudtKey.lngCCD = 5001
             Dim fncValue1 = Function() CDec(fncScalar("SELECT VALUE1 FROM KMFSUB WHERE KAISYA = 905 AND CCD = 5001"))
 
@@ -178,13 +178,13 @@ Namespace Masters
                     "INSERT INTO BUMON (KAISYA, CD, NM, URITAX, TAXNO) VALUES (905, 20, '食品', 1, 2)",
                     "INSERT INTO TAXMF (KAISYA, CD, RITU1, RITU2, ZDATE) VALUES (905, 2, 8, 10, 20191001)")
 
-            Dim objKmf As New clsKMF.mclsKMF With {.mcnnMate = mobj.mcnnMate, .mintKaisya = K}
+            Dim objKmf As New clsKMF.mclsKMF With {.mcnnMate = mobj.mcnnMate, .mintKaisya = cKaisya}
             Assert.False(objKmf.fncGetByCCD(5009))
             Assert.True(objKmf.fncGetByCCD_Deldate(5009))
             Assert.Equal({9L, 20240101L}, {objKmf.mudtKMF(0).mlngCD, CLng(objKmf.mudtKMF(0).mintDELDATE)})
             Assert.False(objKmf.fncGetByCCD_Deldate(5008))
 
-            Dim objTanto As New clsTANTO.mclsTANTO With {.mcnnMate = mobj.mcnnMate, .mintKAISYA = K, .mlngCD = 2}
+            Dim objTanto As New clsTANTO.mclsTANTO With {.mcnnMate = mobj.mcnnMate, .mintKAISYA = cKaisya, .mlngCD = 2}
             Assert.True(objTanto.fncTANTO_Check())
             Assert.Equal({1234, 3}, {objTanto.mintPassWord, objTanto.mintLevel})
             objTanto.mlngCD = 3
@@ -192,14 +192,14 @@ Namespace Masters
 
             Dim objBumon As New clsBUMON.mclsBUMON With {.mcnnMate = mobj.mcnnMate}
             objBumon.mudtBUMON = New clsBUMON.mclsBUMON.Data(0) {}
-            objBumon.mudtBUMON(0).mintKAISYA = K
+            objBumon.mudtBUMON(0).mintKAISYA = cKaisya
             objBumon.mudtBUMON(0).mintCD = 20
             Assert.True(objBumon.fnc部門_get())
             Assert.Equal({1, 2}, {objBumon.mudtBUMON(0).mintURITAX, objBumon.mudtBUMON(0).mintTAXNO})
             objBumon.mudtBUMON(0).mintCD = 21
             Assert.False(objBumon.fnc部門_get())
 
-            Dim objTax As New clsTAXMF.mclsTAXMF With {.mcnnMate = mobj.mcnnMate, .mintKAISYA = K, .mintCD = 2}
+            Dim objTax As New clsTAXMF.mclsTAXMF With {.mcnnMate = mobj.mcnnMate, .mintKAISYA = cKaisya, .mintCD = 2}
             Assert.True(objTax.fncTAXMF_Check())
             Assert.Equal({8D, 10D, 20191001D}, {objTax.mdecRITU1, objTax.mdecRITU2, CDec(objTax.mintZDATE)})
             objTax.mintCD = 3

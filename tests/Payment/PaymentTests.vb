@@ -1,4 +1,4 @@
-' Job 5, F5 会計: the payment dialog frmH0501MH_会計, opened modally and driven through its handlers.
+' F5 会計: the payment dialog frmH0501MH_会計, opened modally and driven through its handlers.
 Imports Xunit
 Imports H0501MH
 Imports H0501MH.modH0501MH

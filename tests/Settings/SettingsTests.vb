@@ -1,4 +1,4 @@
-' Job 10, Shift+F5 設定: the super password, the per-field settings and F12, and the screen
+' Shift+F5 設定: the super password, the per-field settings and F12, and the screen
 ' definition file that the main screen writes and reads back.
 Imports System.IO
 Imports Xunit
@@ -56,7 +56,7 @@ Namespace Settings
         End Sub
 
         <Fact>
-        Public Sub Job10_ShiftF5StoresTheFields_SavesTheScreenDefinition_AndTheScreenFollows()
+        Public Sub ShiftF5StoresTheFields_SavesTheScreenDefinition_AndTheScreenFollows()
             Dim main = MainScreen.NewSlip()
             Dim strFile = Path.Combine(gstrAPL_PATH, "INI", "H0501MH_売上入力.xml")
             Dim bytShipped = File.ReadAllBytes(strFile)
@@ -77,14 +77,14 @@ Namespace Settings
                                        Return True
                                    End Function)
                 Ui.Press(main, Keys.F17)
-                Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
+                Assert.Equal(strExpect, {Fields(KeyCtrl.納品書印刷), Fields(KeyCtrl.顧客), Fields(KeyCtrl.備考)})
                 Assert.False(main.grpPrint.Visible)
                 Assert.Equal("1002", main.txt顧客.Text)
                 Assert.Contains("    1002,", File.ReadAllText(strFile))
 
                 Array.Clear(gudt項目Data, 0, gudt項目Data.Length)
                 Ui.Call(main, "subXml_画面定義_Read")
-                Assert.Equal(strExpect, {Fields(2), Fields(4), Fields(7)})
+                Assert.Equal(strExpect, {Fields(KeyCtrl.納品書印刷), Fields(KeyCtrl.顧客), Fields(KeyCtrl.備考)})
             Finally
                 File.WriteAllBytes(strFile, bytShipped)
                 Ui.Call(main, "subXml_画面定義_Read")
@@ -113,7 +113,7 @@ Namespace Settings
                 ' Both answers were taken: the password was asked, then the dialog shown.
                 Assert.Empty(Ui.Answers)
                 Assert.Equal("abc", strShown)
-                Assert.Equal("abc", gudt項目Data(7).strNewSet)
+                Assert.Equal("abc", gudt項目Data(KeyCtrl.備考).strNewSet)
                 Assert.Contains("0007,0001,00000,     abc,", File.ReadAllText(strFile))
             Finally
                 Ui.Answers.Clear()

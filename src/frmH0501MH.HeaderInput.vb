@@ -304,7 +304,7 @@ Partial Public Class frmH0501MH
         Next
 
         ' When no item is marked for focus, the first key control gets it.
-        mctrlKey(1).Focus()
+        mctrlKey(KeyCtrl.区分).Focus()
         mblnChk_Cancel = False
     End Sub
 

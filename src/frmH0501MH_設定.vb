@@ -153,7 +153,7 @@ Public Class frmH0501MH_設定
             Select Case i
                 ' Fields 1, 2 and 9 are 0/1 flags, so any nonzero stored value is shown as "1".
                 ' Only they are read as a number; the other fields keep their text.
-                Case 1, 2, 9
+                Case KeyCtrl.区分, KeyCtrl.納品書印刷, KeyCtrl.売上日付
                     If fncCheck_CInt(gudt項目Data(i).strNewSet.Trim) = 0 Then
                         mtxtValue(i).Text = "0"
                     Else

@@ -129,7 +129,6 @@ Module modH0501MH
     End Enum
 
 
-
     Public genmMode As 処理Mode = 処理Mode.新規
     Public gblnFlgGuidMsg残す As Boolean = False
 
